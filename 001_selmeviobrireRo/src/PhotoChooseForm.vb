@@ -1,0 +1,24 @@
+Partial Public Class PhotoChooseForm : Inherits ndWin32.GuiBaseForm
+    ''' <summary>
+    ''' CheckFolder runs on every construction, after the designer controls exist.
+    ''' </summary>
+    Public Sub New()
+
+        ' 此调用是设计器所必需的。
+        InitializeComponent()
+
+        ' 在 InitializeComponent() 调用之后添加任何初始化。
+        CheckFolder()
+    End Sub
+
+    ''' <summary>
+    ''' With no Handles clause, these run only if attached elsewhere.
+    ''' </summary>
+    Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+
+    Private Sub btn_minimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.WindowState = FormWindowState.Minimized
+    End Sub
+End Class
