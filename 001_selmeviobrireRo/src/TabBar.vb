@@ -82,6 +82,14 @@ Partial Friend Class TabBar
     Public Event CloseClicked As EventHandler
 
     Public Property MaxPageWidth() As Integer
+        Get
+            Return m_MaxPageWidth
+        End Get
+        Set(ByVal Value As Integer)
+            m_MaxPageWidth = Value
+            CaculateTabSize()
+        End Set
+    End Property
 
     ''' <summary>
     ''' Write-only. It only toggles the close button's visibility.
@@ -156,6 +164,13 @@ Partial Friend Class TabBar
 #Region "set properties"
 
         Public Property EnableImage() As Image
+            Get
+                Return m_EnableImage
+            End Get
+            Set(ByVal Value As Image)
+                m_EnableImage = Value
+            End Set
+        End Property
 
         Public WriteOnly Property DisableImage() As Image
             Set(ByVal Value As Image)
@@ -178,6 +193,13 @@ Partial Friend Class TabBar
 
 #Region "set properties"
         Public Property EnableImage() As Image
+            Get
+                Return m_EnableImage
+            End Get
+            Set(ByVal Value As Image)
+                m_EnableImage = Value
+            End Set
+        End Property
 
         Public WriteOnly Property DisableImage() As Image
             Set(ByVal Value As Image)

@@ -52,6 +52,14 @@ Partial Public Class TabPanel
 
    
     Public Property ShowCloseButton() As Boolean
+        Get
+            Return m_blnShowClose
+        End Get
+        Set(ByVal Value As Boolean)
+            m_blnShowClose = Value
+            m_TabBar.ShowCloseButton = Value
+        End Set
+    End Property
 
    
     ''' <summary>

@@ -35,6 +35,14 @@ Public Class TabPanelPage
     End Property
 
     Public Property Text() As String
+        Get
+            Return m_strTitle
+        End Get
+        Set(ByVal Value As String)
+            m_strTitle = Value
+            RaiseEvent TitleChanged(Me, EventArgs.Empty)
+        End Set
+    End Property
 
     Public Event TitleChanged As EventHandler
 
@@ -81,6 +89,18 @@ Public Class TabPanelPage
 #End Region
 
 #Region "event"
+    ''' <summary>
+    ''' Closes the page: a form closes and its page leaves the collection; any other control
+    ''' leaves at once.
+    ''' </summary>
+    Public Sub Close()
+        Dim frm As Form = TryCast(m_objCtrl, Form)
+        If frm IsNot Nothing Then
+            frm.Close()
+        ElseIf m_TabPanel IsNot Nothing Then
+            m_TabPanel.Pages.RemovePage(Me)
+        End If
+    End Sub
 
 #End Region
     Shared Sub New()

@@ -1,0 +1,8 @@
+Public Class WMCalendarManager
+
+    Shared Sub New()
+        PriviZo.Startup()
+
+    End Sub
+
+End Class

@@ -1,0 +1,5 @@
+' placeholder until its issue fills it
+Partial Class NewSMS
+    Private Sub InitializeComponent()
+    End Sub
+End Class

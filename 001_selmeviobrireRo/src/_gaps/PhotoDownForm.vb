@@ -1,0 +1,11 @@
+' placeholder until its issue fills it
+Partial Class PhotoDownForm
+    Private Sub InitializeComponent()
+    End Sub
+    Private Sub CheckFolder()
+    End Sub
+    Private Sub ShowStep(ByVal i As Integer)
+    End Sub
+    Private Sub ClearTempFolder()
+    End Sub
+End Class

@@ -1,0 +1,2 @@
+Public Class MainFormTests
+End Class
