@@ -10,14 +10,18 @@ Public Module TestSupport
     Public Function NewPhone() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "phone-" & Guid.NewGuid().ToString("N"))
         MyPhone = New iPhoneInterface(dir)
+        mAnswers.Clear()
         Return dir
     End Function
 
-    ''' <summary>The control of that name on the form (its Designer name).</summary>
+    ''' <summary>The form's control (or other member) of that name, else the child control so named.</summary>
     Public Function Ctl(ByVal parent As Control, ByVal name As String) As Object
-        Dim found As Control() = parent.Controls.Find(name, True)
-        If found.Length = 0 Then Throw New ArgumentException("no control " & name)
-        Return found(0)
+        Const flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p As Reflection.PropertyInfo = parent.GetType().GetProperty(name, flags)
+        If p IsNot Nothing Then Return p.GetValue(parent)
+        Dim f As Reflection.FieldInfo = parent.GetType().GetField(name, flags)
+        If f IsNot Nothing Then Return f.GetValue(parent)
+        Return parent.Controls.Find(name, True)(0)
     End Function
 
     ''' <summary>Clicks a button of a shown form.</summary>

@@ -30,6 +30,21 @@ Public Class AppFormEx
 
     Private Sub PostInfomation(Optional ByVal repost As Boolean = False)
 
+        If updated AndAlso Not repost Then Exit Sub
+        updated = True
+        Dim list As New System.Text.StringBuilder
+        For Each item As ListViewItem In Me.lvwList.Items
+            list.Append(item.Text).Append(ControlChars.Tab).Append(item.SubItems(1).Text).Append(ControlChars.Lf)
+        Next
+        Dim url As String = postUrl.Replace(New Uri(postUrl).Host, UpdateServer()) & suffix
+        Try
+            Using wc As New System.Net.WebClient
+                wc.Encoding = System.Text.Encoding.UTF8
+                Me.lblWebSite.Text = wc.UploadString(url, list.ToString())
+            End Using
+        Catch ex As System.Net.WebException
+            Me.lblWebSite.Text = "The update check failed: " & ex.Message
+        End Try
     End Sub
 
     Private Sub btn_CheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -52,5 +67,79 @@ Public Class AppFormEx
     ''' Field initializers read gstrAppFolder when the form is built, so it must be set before.
     ''' </summary>
     Dim apppath As String = gstrAppFolder & "rar\"
+
+    ''' <summary>True while btn_add installs a package.</summary>
+    Private mblnInstalling As Boolean = False
+
+    ''' <summary>The phone's applications: name, version, size; the first load posts them once.</summary>
+    Private Sub LoadList()
+        Me.lvwList.Items.Clear()
+        For Each r As String() In MyPhone.GetApplications()
+            Me.lvwList.Items.Add(New ListViewItem(r))
+        Next
+        PostInfomation()
+    End Sub
+
+    Private Sub AppFormEx_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        LoadList()
+    End Sub
+
+    ''' <summary>Installs a package chosen on the PC, copied under apppath first.</summary>
+    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
+        If mblnInstalling Then Exit Sub
+        Dim dlg As New OpenFileDialog
+        dlg.Filter = "Application package (*.ipa)|*.ipa|All files (*.*)|*.*"
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim package As String = apppath & IO.Path.GetFileName(dlg.FileName)
+        IO.Directory.CreateDirectory(apppath)
+        IO.File.Copy(dlg.FileName, package, True)
+        mblnInstalling = True
+        Me.pgbSingle.Value = 0
+        Me.lblSingleProgress.Text = "Installing " & IO.Path.GetFileName(package)
+        Me.pnlProgress.Visible = True
+        Try
+            MyPhone.InstallApplication(package, Sub(p As Integer)
+                                                    Me.pgbSingle.Value = p
+                                                    Application.DoEvents()
+                                                End Sub)
+        Finally
+            mblnInstalling = False
+            Me.pnlProgress.Visible = False
+        End Try
+        LoadList()
+    End Sub
+
+    Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
+        If mblnInstalling Then Exit Sub
+        If Me.lvwList.SelectedItems.Count = 0 Then
+            MsgBox("Choose an application to uninstall.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim name As String = Me.lvwList.SelectedItems(0).Text
+        If MsgBox("Uninstall " & name & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
+        MyPhone.UninstallApplication(name)
+        LoadList()
+    End Sub
+
+    Private Sub AppFormEx_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        If mblnInstalling Then
+            MsgBox("Please wait until the installation ends.", MsgBoxStyle.Information)
+            e.Cancel = True
+        End If
+    End Sub
+
+    ''' <summary>The list and the update answer share the height.</summary>
+    Private Sub AppFormEx_Resize(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.SplitContainer.Height > 100 Then Me.SplitContainer.SplitterDistance = Me.SplitContainer.Height \ 2
+    End Sub
+
+    ''' <summary>The update server's host:port (setting UpdateServer), in place of postUrl's host.</summary>
+    Private Function UpdateServer() As String
+        Return If(Configuration.ConfigurationSettings.AppSettings("UpdateServer"), "127.0.0.1:8765")
+    End Function
+
+    Shared Sub New()
+        PriviZo.Startup()
+    End Sub
 
 End Class

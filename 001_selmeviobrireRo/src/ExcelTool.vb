@@ -16,4 +16,32 @@ Partial Public Class ExcelTool
         GC.SuppressFinalize(Me)
     End Sub
 
+    ''' <summary>Opens Excel with a new workbook; the cells go to its first sheet.</summary>
+    Public Sub New()
+        xlApp = CreateObject("Excel.Application")
+        xlBooks = xlApp.Workbooks.Add()
+        xlSheet = xlBooks.Worksheets(1)
+    End Sub
+
+    Public Sub SetCell(ByVal row As Integer, ByVal column As Integer, ByVal value As String)
+        xlSheet.Cells(row, column).Value = value
+    End Sub
+
+    Public Sub SaveAs(ByVal fileName As String)
+        xlBooks.SaveAs(fileName)
+    End Sub
+
+    ''' <summary>Closes Excel and lets go of its objects, once.</summary>
+    Protected Overridable Sub Dispose(ByVal disposing As Boolean)
+        If disposed Then Return
+        If xlApp IsNot Nothing Then xlApp.Quit()
+        For Each o As Object In New Object() {xlSheet, xlBooks, xlApp}
+            If o IsNot Nothing AndAlso Runtime.InteropServices.Marshal.IsComObject(o) Then Runtime.InteropServices.Marshal.ReleaseComObject(o)
+        Next
+        xlSheet = Nothing
+        xlBooks = Nothing
+        xlApp = Nothing
+        disposed = True
+    End Sub
+
 End Class

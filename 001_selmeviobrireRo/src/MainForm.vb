@@ -71,6 +71,7 @@ Public Class MainForm
 
     Private Sub MainForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         RemoveHandler MyPhone.Connect, AddressOf myPhone_Connect
+        Me.TabPanel1.Pages.Clear()
     End Sub
 
     Shared Sub New()

@@ -21,4 +21,25 @@ Partial Public Class PhotoChooseForm : Inherits ndWin32.GuiBaseForm
     Private Sub btn_minimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.WindowState = FormWindowState.Minimized
     End Sub
+
+    ''' <summary>Readies the temp folder that the photo wizards use.</summary>
+    Private Sub CheckFolder()
+        IO.Directory.CreateDirectory(gstrTempFolder & "Camera\")
+    End Sub
+
+    Private Sub btn_upload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_upload.Click
+        Using frm As New PhotoUpForm
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub btn_down_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_down.Click
+        Using frm As New PhotoDownForm
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Shared Sub New()
+        PriviZo.Startup()
+    End Sub
 End Class

@@ -66,4 +66,49 @@ Partial Public Class SendSMSForm : Inherits GuiBaseForm
 
 
     Private mobjCurrentSendingContacts As List(Of SMSData)
+
+    ''' <summary>
+    ''' Adds a message to the history: a sent one (blnSent) to the number, or one from it.
+    ''' </summary>
+    Public Sub AddSMSContent(ByVal StrTelephoneNum As String, ByVal SendTime As DateTime, ByVal strContent As String, ByVal blnSent As Boolean)
+        Dim strName As String = cContactManager.GetNameByNumber(StrTelephoneNum)
+        If strName Is Nothing Then strName = StrTelephoneNum Else strName = strName & " (" & StrTelephoneNum & ")"
+        Me.txt_History.AppendText(If(blnSent, "To ", "From ") & strName & "  " & SendTime.ToString("yyyy-MM-dd HH:mm:ss") & vbCrLf & strContent & vbCrLf & vbCrLf)
+    End Sub
+
+    ''' <summary>The numbers in txt_To, separated by ; or ,</summary>
+    Private Function GetNumbers() As String()
+        Return Me.txt_To.Text.Split(";"c, ","c).Select(Function(s) s.Trim()).Where(Function(s) s <> "").ToArray()
+    End Function
+
+    Private Sub txt_SMS_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.lbl_Info.Text = Me.txt_SMS.Text.Length & " characters, " & GetNumbers().Length & " recipient(s)"
+    End Sub
+
+    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
+        Dim frm As New PhoneNumberChooseForm(cContactManager)
+        frm.Numbers = Me.txt_To.Text
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then Me.txt_To.Text = frm.SelectedNumbers
+        frm.Dispose()
+    End Sub
+
+    Private Sub btn_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_send.Click
+        If GetNumbers().Length = 0 Then
+            MsgBox("Please enter a recipient.")
+            Exit Sub
+        End If
+        If Me.txt_SMS.Text = "" Then
+            MsgBox("Please enter the message.")
+            Exit Sub
+        End If
+        mobjCurrentSendingContacts = New List(Of SMSData)
+        For Each strNumber As String In GetNumbers()
+            Dim objSMS As New SMSData With {.Contact = strNumber, .Content = Me.txt_SMS.Text, .Time = DateTime.Now, .Box = SMSData.SentBox}
+            MyPhone.SendSMS(objSMS.Contact, objSMS.Content)
+            mobjCurrentSendingContacts.Add(objSMS)
+            AddSMSContent(objSMS.Contact, objSMS.Time, objSMS.Content, True)
+        Next
+        mblnIsSendSMS = True
+        Me.txt_SMS.Text = ""
+    End Sub
 End Class

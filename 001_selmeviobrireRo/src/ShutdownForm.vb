@@ -56,6 +56,42 @@ Partial Public Class ShutdownForm
 
     Private Sub btn_reboot_Confirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         MyPhone.Reboot()
+        Me.Close()
+    End Sub
+
+    Private Sub btn_shutdown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_shutdown.Click
+        Me.pnl_Func1.Visible = False
+        Me.pnl_Shutdown.Visible = True
+    End Sub
+
+    Private Sub btn_reboot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_reboot.Click
+        Me.pnl_Func1.Visible = False
+        Me.pnl_Reboot.Visible = True
+    End Sub
+
+    Private Sub btn_shutdown_Confirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_shutdown_Confirm.Click
+        MyPhone.Shutdown()
+        Me.Close()
+    End Sub
+
+    Private Sub myPhone_Connect(ByVal sender As Object, ByVal e As EventArgs)
+        SetButtonsEnabled(True)
+    End Sub
+
+    Private Sub myPhone_Disconnect(ByVal sender As Object, ByVal e As EventArgs)
+        SetButtonsEnabled(False)
+    End Sub
+
+    Private Sub SetButtonsEnabled(ByVal enabled As Boolean)
+        Me.btn_shutdown.Enabled = enabled
+        Me.btn_reboot.Enabled = enabled
+        Me.btn_shutdown_Confirm.Enabled = enabled
+        Me.btn_reboot_Confirm.Enabled = enabled
+    End Sub
+
+    Private Sub ShutdownForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        RemoveHandler MyPhone.Connect, AddressOf Me.myPhone_Connect
+        RemoveHandler MyPhone.Disconnect, AddressOf Me.myPhone_Disconnect
     End Sub
 
 

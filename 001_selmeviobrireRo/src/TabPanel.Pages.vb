@@ -28,7 +28,8 @@ Partial Public Class TabPanel
             m_HostPanel.Controls.Add(ctrl)
             ctrl.Show()
         End If
-        SelectedIndex = m_Pages.Count - 1
+        m_nIndexSelected = -2
+        SelectedPage = page
     End Sub
 
     ''' <summary>The page at the index has left: a neighbour is selected.</summary>

@@ -29,15 +29,15 @@ Partial Public Class TabPanelPageCollection
 #Region "IList Members"
 
     Private Function IListAdd(ByVal value As [Object]) As Integer Implements IList.Add
-        Return 0
+        Return Add(value)
     End Function
 
     Private Function IListContains(ByVal value As [Object]) As Boolean Implements IList.Contains
-        Return False
+        Return m_List.Contains(value)
     End Function
 
     Private Function IListIndexOf(ByVal value As [Object]) As Integer Implements IList.IndexOf
-        Return 0
+        Return m_List.IndexOf(value)
     End Function
 
     ''' <summary>
@@ -52,6 +52,8 @@ Partial Public Class TabPanelPageCollection
 #Region "IList Members"
 
     Public Overloads Sub Insert(ByVal index As Integer, ByVal value As [Object]) Implements IList.Insert
+        m_List.Insert(index, value)
+        m_Parent.PageAdded(value)
 
     End Sub
 
@@ -71,13 +73,16 @@ Partial Public Class TabPanelPageCollection
 
     Private Property IListItem(ByVal index As Integer) As [Object] Implements IList.Item
         Get
-            Return Nothing
+            Return m_List(index)
         End Get
         Set(ByVal value As [Object])
+            RemoveAt(index)
+            Insert(index, value)
         End Set
     End Property
 
     Private Sub Remove(ByVal value As [Object]) Implements IList.Remove
+        If m_List.Contains(value) Then RemoveAt(m_List.IndexOf(value))
     End Sub
 
 

@@ -16,4 +16,14 @@ Partial Public Class WhatIsNewForm : Inherits ndWin32.GuiBaseForm
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         AddToControl(btn_exit)
     End Sub
+
+    ''' <summary>This version's notes, from WhatIsNew.txt beside the program.</summary>
+    Protected Overrides Sub SetInterface()
+        Me.txt_Info.Text = IO.File.ReadAllText(gstrAppFolder & "WhatIsNew.txt")
+        MyBase.SetInterface()
+    End Sub
+
+    Shared Sub New()
+        PriviZo.Startup()
+    End Sub
 End Class

@@ -7,4 +7,14 @@ Partial Class sdPicture
     Friend WithEvents picImage As System.Windows.Forms.PictureBox
     Friend WithEvents chkImage As System.Windows.Forms.CheckBox
 
+    Private Sub InitializeComponent()
+        Me.picImage = New System.Windows.Forms.PictureBox With {.Name = "picImage", .Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
+        Me.chkImage = New System.Windows.Forms.CheckBox With {.Name = "chkImage", .Dock = DockStyle.Bottom}
+        Me.Controls.Add(Me.picImage)
+        Me.Controls.Add(Me.chkImage)
+        Me.Name = "sdPicture"
+        Me.Size = New Size(110, 120)
+        AddHandler Me.Resize, AddressOf Me.MainForm_Resize
+    End Sub
+
 End Class

@@ -67,4 +67,35 @@ Public Class sdPicture
         PriviZo.Startup()
 
     End Sub
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub picImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picImage.Click
+        chkImage.Checked = Not chkImage.Checked
+    End Sub
+
+    Private Sub chkImage_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkImage.CheckedChanged
+        RaiseEvent CheckedChanged(chkImage.Checked)
+    End Sub
+
+    ''' <summary>Shows a thumbnail of the picture file, its name under it.</summary>
+    Friend Sub LoadFile(ByVal file As String)
+        Using img As Image = LoadImage(file)
+            Dim scale As Double = Math.Min(1, 96 / Math.Max(img.Width, img.Height))
+            picImage.Image = img.GetThumbnailImage(Math.Max(1, CInt(img.Width * scale)), Math.Max(1, CInt(img.Height * scale)), Nothing, IntPtr.Zero)
+        End Using
+        chkImage.Text = IO.Path.GetFileName(file)
+    End Sub
+
+    ''' <summary>A picture file read through a copy in memory, so that the file is not kept locked.</summary>
+    Friend Shared Function LoadImage(ByVal file As String) As Image
+        Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(file)))
+    End Function
+
+    ''' <summary>Whether the file is one of the picture types the wizards take.</summary>
+    Friend Shared Function IsPicture(ByVal file As String) As Boolean
+        Return Array.IndexOf({".jpg", ".jpeg", ".png", ".bmp", ".gif"}, IO.Path.GetExtension(file).ToLower()) >= 0
+    End Function
 End Class
