@@ -1,54 +1,36 @@
-' Stand-in for Excel (a host program): CreateObject("Excel.Application") finds the class by its ProgId.
-' It keeps the cells it is given; SaveAs writes them to the file as plain text, a row a line, the cells
-' of a row split by tabs.
-Imports System.Runtime.InteropServices
-
+' Stand-in for Excel (a host program), found by its ProgId: SaveAs writes the cells given, a row a line, split by tabs.
 Namespace Excel
-
-    <ProgId("Excel.Application")>
+    <Runtime.InteropServices.ProgId("Excel.Application")>
     Public Class Application
-        Public ReadOnly Property Workbooks As New Workbooks
+        Public ReadOnly Property Workbooks As New Workbook
 
         Public Sub Quit()
         End Sub
     End Class
 
-    Public Class Workbooks
-        Public Function Add() As Workbook
-            Return New Workbook
-        End Function
-    End Class
-
+    ''' <summary>Workbooks, workbook and sheet in one.</summary>
     Public Class Workbook
-        Private ReadOnly mSheet As New Worksheet
+        Private ReadOnly Given As New List(Of Range)
 
-        ''' <summary>The workbook's one sheet.</summary>
-        Public Function Worksheets(ByVal index As Integer) As Worksheet
-            Return mSheet
+        Public Function Add() As Workbook
+            Return Me
+        End Function
+
+        Public Function Worksheets(ByVal index As Integer) As Workbook
+            Return Me
+        End Function
+
+        Public Function Cells(ByVal row As Integer, ByVal column As Integer) As Range
+            Given.Add(New Range With {.Row = row, .Column = column})
+            Return Given.Last()
         End Function
 
         Public Sub SaveAs(ByVal fileName As String)
-            Dim cells As Dictionary(Of Point, Range) = mSheet.Given
-            Dim rows As Integer = cells.Keys.Select(Function(p) p.Y).DefaultIfEmpty(0).Max()
-            Dim columns As Integer = cells.Keys.Select(Function(p) p.X).DefaultIfEmpty(0).Max()
-            File.WriteAllLines(fileName, Enumerable.Range(1, rows).Select(Function(r) String.Join(ControlChars.Tab,
-                Enumerable.Range(1, columns).Select(Function(c) If(cells.ContainsKey(New Point(c, r)), CStr(cells(New Point(c, r)).Value), "")))))
+            File.WriteAllLines(fileName, Given.GroupBy(Function(c) c.Row).OrderBy(Function(g) g.Key).Select(Function(g) String.Join(vbTab, g.OrderBy(Function(c) c.Column).Select(Function(c) c.Value))))
         End Sub
     End Class
 
-    Public Class Worksheet
-        ''' <summary>The cells given a value, by (column, row).</summary>
-        Friend ReadOnly Given As New Dictionary(Of Point, Range)
-
-        Public Function Cells(ByVal row As Integer, ByVal column As Integer) As Range
-            Dim key As New Point(column, row)
-            If Not Given.ContainsKey(key) Then Given(key) = New Range
-            Return Given(key)
-        End Function
-    End Class
-
     Public Class Range
-        Public Property Value As Object
+        Public Row, Column As Integer, Value As Object
     End Class
-
 End Namespace

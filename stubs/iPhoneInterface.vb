@@ -133,18 +133,7 @@ Namespace selmevio.iPhone
         End Function
 
         Private Shared Function Unescape(ByVal s As String) As String
-            Dim sb As New StringBuilder
-            Dim i As Integer = 0
-            While i < s.Length
-                If s(i) = "\"c AndAlso i + 1 < s.Length Then
-                    i += 1
-                    sb.Append(If(s(i) = "t"c, ControlChars.Tab, If(s(i) = "n"c, vbCrLf, s(i))))
-                Else
-                    sb.Append(s(i))
-                End If
-                i += 1
-            End While
-            Return sb.ToString()
+            Return Text.RegularExpressions.Regex.Replace(s, "\\(.)", Function(m) If(m.Groups(1).Value = "t", ControlChars.Tab, If(m.Groups(1).Value = "n", vbCrLf, m.Groups(1).Value)))
         End Function
 
         ''' <summary>Records what the device did in device.log: time, then the action.</summary>

@@ -5,13 +5,9 @@ Public Class NotesTests
         MyPhone.WriteFile("Notes/a.txt", "hello")
         Dim f As New NotesForm
         f.Show()
-        Titles(f)(0).Selected = True
+        f.lvwList.Items(0).Selected = True
         Application.DoEvents()
         Return f
-    End Function
-
-    Private Function Titles(ByVal f As NotesForm) As ListView.ListViewItemCollection
-        Return DirectCast(Ctl(f, "lvwList"), ListView).Items
     End Function
 
     Private Function Fill(ByVal title As String) As Action(Of Form)
@@ -29,7 +25,7 @@ Public Class NotesTests
                End Sub)
         Click(f, "btn_add")
         Assert.Equal("milk", MyPhone.ReadFile("Notes/shop.txt"))
-        Assert.Equal({"a", "shop"}, Titles(f).Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"a", "shop"}, f.lvwList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         f.Close()
     End Sub
 
@@ -53,19 +49,14 @@ Public Class NotesTests
 
     <Fact> Public Sub SaveEdit()
         Dim f = Open()
-        Assert.Equal("hello", Ctl(f, "txtNotes").Text)
-        Ctl(f, "txtNotes").Text = "bye"
+        Assert.Equal("hello", f.txtNotes.Text)
+        f.txtNotes.Text = "bye"
         Click(f, "btn_savemodify")
         Assert.Equal("bye", MyPhone.ReadFile("Notes/a.txt"))
-        f.Close()
-    End Sub
-
-    <Fact> Public Sub CloseOffersToSave()
-        Dim f = Open()
-        Ctl(f, "txtNotes").Text = "bye"
+        f.txtNotes.Text = "hi"
         Answer(Reply(DialogResult.Yes))
         f.Close()
-        Assert.Equal("bye", MyPhone.ReadFile("Notes/a.txt"))
+        Assert.Equal("hi", MyPhone.ReadFile("Notes/a.txt"))
     End Sub
 
     <Fact> Public Sub Delete()
@@ -73,7 +64,7 @@ Public Class NotesTests
         Answer(Reply(DialogResult.Yes))
         Click(f, "btn_delete")
         Assert.Empty(MyPhone.GetFiles("Notes"))
-        Assert.Equal(0, Titles(f).Count)
+        Assert.Empty(f.lvwList.Items)
         f.Close()
     End Sub
 

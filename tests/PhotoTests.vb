@@ -12,8 +12,7 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub UploadTwoOfThree()
-        Dim phone As String = NewPhone()
-        Dim pc As String = Pictures(Path.Combine(phone & "-pc", "sub"), 3)
+        Dim pc As String = Pictures(Path.Combine(NewPhone() & "-pc", "sub"), 3)
         Dim f As New PhotoUpForm
         f.Show()
         Click(f, "btnNext")
@@ -47,7 +46,7 @@ Public Class PhotoTests
         f.Close()
     End Sub
 
-    ''' <summary>Runs the download wizard over a phone with two pictures, saving into a new folder.</summary>
+    ''' <summary>The download wizard over a phone with two pictures; the names saved.</summary>
     Private Function Download(ByVal ownNames As Boolean, ByVal delete As Boolean) As String()
         Pictures(Path.Combine(NewPhone(), "DCIM"), 2)
         Dim pc As String = Directory.CreateDirectory(MyPhone.Folder & "-pc").FullName
@@ -78,12 +77,11 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub ChooseOpensTheUploadWizard()
-        NewPhone()
         Dim f As New PhotoChooseForm
         f.Show()
         Dim opened As String = ""
         Answer(Sub(w)
-                   opened = w.Name
+                   opened = w.GetType().Name
                    w.Close()
                End Sub)
         Click(f, "btn_upload")

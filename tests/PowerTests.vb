@@ -1,30 +1,26 @@
 Public Class PowerTests
-    <Fact>
-    Public Sub RebootIsRecordedAndThePhoneReconnects()
+    ''' <summary>Chooses the action on the Power window and confirms it; the device log after.</summary>
+    Private Function Confirm(ByVal action As String) As String
         Dim dir As String = NewPhone()
         Dim f As New ShutdownForm(2)
         f.Show()
-        Click(f, "btn_reboot")
-        Click(f, "btn_reboot_Confirm")
-        Assert.Contains("reboot", File.ReadAllText(Path.Combine(dir, "device.log")))
+        Click(f, "btn_" & action)
+        Click(f, "btn_" & action & "_Confirm")
+        Assert.True(f.IsDisposed)
+        Return File.ReadAllText(Path.Combine(dir, "device.log"))
+    End Function
+
+    <Fact> Public Sub RebootIsRecordedAndThePhoneReconnects()
+        Assert.Contains("reboot", Confirm("reboot"))
         Assert.True(MyPhone.IsConnected)
-        Assert.True(f.IsDisposed)
     End Sub
 
-    <Fact>
-    Public Sub ShutdownIsRecordedAndThePhoneIsDisconnected()
-        Dim dir As String = NewPhone()
-        Dim f As New ShutdownForm(2)
-        f.Show()
-        Click(f, "btn_shutdown")
-        Click(f, "btn_shutdown_Confirm")
-        Assert.Contains("shutdown", File.ReadAllText(Path.Combine(dir, "device.log")))
+    <Fact> Public Sub ShutdownIsRecordedAndThePhoneIsDisconnected()
+        Assert.Contains("shutdown", Confirm("shutdown"))
         Assert.False(MyPhone.IsConnected)
-        Assert.True(f.IsDisposed)
     End Sub
 
-    <Fact>
-    Public Sub WhatIsNewShowsTheNotes()
+    <Fact> Public Sub WhatIsNewShowsTheNotes()
         Dim f As New WhatIsNewForm
         f.Show()
         Assert.Contains("What's new", Ctl(f, "txt_Info").Text)

@@ -1,5 +1,4 @@
 Public Class SMSTests
-    ' A phone with two received messages (one unread, from the contact Ann) and one sent.
     Private Function Open() As SMSForm
         NewPhone()
         MyPhone.WriteRecords("contacts.txt", {New String() {"1", "Ann", "", "MobileTelephoneNumber", "555-0101"}})
@@ -45,7 +44,6 @@ Public Class SMSTests
 
     <Fact> Sub Delete_and_no_selection()
         Dim f = Open()
-        Answer(Reply(DialogResult.OK))
         Click(f, "btnDelete")
         Assert.Equal(3, MyPhone.ReadRecords("sms.txt").Count)
         Select1(f, "Hello")
@@ -59,10 +57,10 @@ Public Class SMSTests
     <Fact> Sub Backup_then_restore_on_emptied_phone()
         Dim f = Open()
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
-        Answer(ChooseFile(file), Reply(DialogResult.OK))
+        Answer(ChooseFile(file))
         Click(f, "btnBackup")
         MyPhone.WriteRecords("sms.txt", New List(Of String()))
-        Answer(ChooseFile(file), Reply(DialogResult.OK))
+        Answer(ChooseFile(file))
         Click(f, "btnRestore")
         Assert.Equal({"Hello", "Lunch at noon", "Hi Ann"}, MyPhone.ReadRecords("sms.txt").Select(Function(r) r(3)).ToArray())
         Assert.Equal("Inbox (2)", f.tvwTree.Nodes(0).Text)

@@ -1,20 +1,20 @@
 Public Class SendSMSTests
-    Private Function TwoContacts() As ContactManager
+    Private Function NewForm() As SendSMSForm
+        NewPhone()
         Dim cm As New ContactManager
         cm.AddContact("Ann", "555-0101")
         cm.AddContact("Bob", "555-0102")
-        Return cm
+        NewForm = New SendSMSForm(cm)
+        NewForm.Show()
     End Function
 
     <Fact> Public Sub SendsToTwoNumbers()
-        NewPhone()
+        Dim f = NewForm()
         MyPhone.AppendRecord("sms.txt", "7", "0", "555-0101", "old", "2024-01-01 10:00:00", "Inbox")
-        Dim f As New SendSMSForm(TwoContacts())
-        f.Show()
         f.txt_To.Text = "555-0101; 555-0199"
         f.txt_SMS.Text = "hi"
         Click(f, "btn_send")
-        Dim sent = MyPhone.ReadRecords("sms.txt").Where(Function(r) r(5) = "Sent").ToList()
+        Dim sent = MyPhone.ReadRecords("sms.txt").Where(Function(r) r(5) = "Sent")
         Assert.Equal({"8 555-0101 hi", "9 555-0199 hi"}, sent.Select(Function(r) r(0) & " " & r(2) & " " & r(3)))
         Assert.True(f.IsSendSMS)
         Assert.Equal("", f.txt_SMS.Text)
@@ -23,15 +23,12 @@ Public Class SendSMSTests
     End Sub
 
     <Fact> Public Sub EmptyTextOrRecipientRefused()
-        NewPhone()
-        Dim f As New SendSMSForm(TwoContacts())
-        f.Show()
+        Dim f = NewForm()
         f.txt_To.Text = "555-0101"
-        Answer(Reply(DialogResult.OK))
+        Answer(Reply(DialogResult.OK), Reply(DialogResult.OK))
         Click(f, "btn_send")
         f.txt_To.Text = " ; "
         f.txt_SMS.Text = "hi"
-        Answer(Reply(DialogResult.OK))
         Click(f, "btn_send")
         Assert.Empty(MyPhone.ReadRecords("sms.txt"))
         Assert.Equal("hi", f.txt_SMS.Text)
@@ -39,20 +36,18 @@ Public Class SendSMSTests
     End Sub
 
     <Fact> Public Sub ChooserSearchAddRemovePreset()
-        NewPhone()
-        Dim f As New SendSMSForm(TwoContacts())
-        f.Show()
+        Dim f = NewForm()
         f.txt_To.Text = "555-0199"
         Dim preset As String = "", found As Integer
         Answer(Sub(d)
-                   Dim lst As ListView = Ctl(d, "lvwList"), sel As ListView = Ctl(d, "lvwSelect")
-                   preset = sel.Items(0).SubItems(1).Text
-                   Ctl(d, "txt_Search").Text = "bob"
-                   found = lst.Items.Count
-                   lst.Items(0).Selected = True
+                   Dim c As PhoneNumberChooseForm = d
+                   preset = c.lvwSelect.Items(0).SubItems(1).Text
+                   c.txt_Search.Text = "bob"
+                   found = c.lvwList.Items.Count
+                   c.lvwList.Items(0).Selected = True
                    Click(d, "btn_add")
-                   sel.SelectedItems.Clear()
-                   sel.Items(0).Selected = True
+                   c.lvwSelect.SelectedItems.Clear()
+                   c.lvwSelect.Items(0).Selected = True
                    Click(d, "btn_remove")
                    Click(d, "btn_OK")
                End Sub)
@@ -64,18 +59,18 @@ Public Class SendSMSTests
     End Sub
 
     <Fact> Public Sub IncomingMessagesShareOnePopup()
-        Dim dir As String = NewPhone()
+        NewPhone()
         MyPhone.AppendRecord("contacts.txt", "1", "Ann", "Lee", "MobileTelephoneNumber", "555-0101")
         Dim main As New MainForm
         main.Show()
-        File.WriteAllText(Path.Combine(dir, "incoming.txt"), "555-0101" & vbTab & "one" & vbLf & "555-0199" & vbTab & "two" & vbLf)
+        MyPhone.WriteFile("incoming.txt", "555-0101" & vbTab & "one" & vbLf & "555-0199" & vbTab & "two")
         MyPhone.CheckIncomingSMS()
         Assert.Equal(2, MyPhone.ReadRecords("sms.txt").Where(Function(r) r(1) = "1" AndAlso r(5) = "Inbox").Count())
         Dim pop As NewSMS = MyResource.MessageformHashtable(NewSMS.FormKey)
-        Assert.Equal("Ann Lee 1/2", Ctl(pop, "lbl_Title").Text & " " & Ctl(pop, "lbl_Status").Text)
-        Link(pop, "lblNext")
+        Assert.Equal("Ann Lee 1/2", pop.lbl_Title.Text & " " & pop.lbl_Status.Text)
+        Link(pop.lblNext)
         Assert.Equal("555-0199 two 2/2", pop.lbl_Title.Text & " " & pop.txt_SMS.Text & " " & pop.lbl_Status.Text)
-        Link(pop, "lblPre")
+        Link(pop.lblPre)
         Assert.Equal("1/2", pop.lbl_Status.Text)
         pop.Close()
         Assert.False(MyResource.MessageformHashtable.ContainsKey(NewSMS.FormKey))
@@ -88,8 +83,7 @@ Public Class SendSMSTests
         main.Close()
     End Sub
 
-    Private Sub Link(ByVal f As Form, ByVal name As String)
-        Dim lnk As LinkLabel = Ctl(f, name)
+    Private Sub Link(ByVal lnk As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lnk, {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
     End Sub
 End Class

@@ -46,15 +46,12 @@ Partial Public Class AddNoteForm : Inherits ndWin32.GuiBaseForm
     End Sub
 
     Private Sub btn_Load_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Load.Click
-        Using dlg As New OpenFileDialog
-            dlg.Filter = "Text files (*.txt)|*.txt"
+        Using dlg As New OpenFileDialog With {.Filter = "Text files (*.txt)|*.txt"}
             If dlg.ShowDialog() = DialogResult.OK Then Me.txt_Memo.Text = IO.File.ReadAllText(dlg.FileName)
         End Using
     End Sub
 
-    ''' <summary>The note is accepted (OK) only when btnOK allowed the close; any other close cancels it.</summary>
     Private Sub AddNoteForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
         Me.DialogResult = If(mblnAllowClose, DialogResult.OK, DialogResult.Cancel)
     End Sub
-
 End Class

@@ -15,76 +15,34 @@ Partial Class AppFormEx
     Friend WithEvents SplitContainer As System.Windows.Forms.SplitContainer
     Private WithEvents ndLine As selmevio.ndWin32.NDLine
 
-    ''' <summary>Shows the update server's answer inside wbWebSite: Mono's WebBrowser has no engine here and drops DocumentText.</summary>
-    Friend lblWebSite As System.Windows.Forms.Label
+    ''' <summary>Shows the update answer in wbWebSite: Mono's WebBrowser shows no DocumentText.</summary>
+    Friend lblWebSite As New Label With {.Dock = DockStyle.Fill}
 
     Private Sub InitializeComponent()
-        Me.lvwList = New System.Windows.Forms.ListView
-        Me.wbWebSite = New System.Windows.Forms.WebBrowser
-        Me.lblWebSite = New System.Windows.Forms.Label
-        Me.ImageList1 = New System.Windows.Forms.ImageList
-        Me.btn_add = New selmevio.ndWin32.ndPictureButton
-        Me.btn_exit = New selmevio.ndWin32.ndPictureButton
-        Me.btn_Refresh = New selmevio.ndWin32.ndPictureButton
-        Me.btn_delete = New selmevio.ndWin32.ndPictureButton
-        Me.pnlProgress = New System.Windows.Forms.Panel
-        Me.lblSingleProgress = New System.Windows.Forms.Label
-        Me.pgbSingle = New System.Windows.Forms.ProgressBar
-        Me.SplitContainer = New System.Windows.Forms.SplitContainer
-        Me.ndLine = New selmevio.ndWin32.NDLine
-        Dim pnlButtons As New FlowLayoutPanel With {.Name = "pnlButtons", .Dock = DockStyle.Top, .AutoSize = True}
-        '
-        Me.btn_Refresh.Name = "btn_Refresh"
-        Me.btn_Refresh.Text = "Refresh"
-        Me.btn_add.Name = "btn_add"
-        Me.btn_add.Text = "Install..."
-        Me.btn_delete.Name = "btn_delete"
-        Me.btn_delete.Text = "Uninstall"
-        Me.btn_exit.Name = "btn_exit"
-        Me.btn_exit.Text = "Close"
-        pnlButtons.Controls.AddRange(New Control() {Me.btn_Refresh, Me.btn_add, Me.btn_delete, Me.btn_exit})
-        Me.ndLine.Name = "ndLine"
-        Me.ndLine.Dock = DockStyle.Top
-        '
-        Me.lvwList.Name = "lvwList"
-        Me.lvwList.Dock = DockStyle.Fill
-        Me.lvwList.View = View.Details
-        Me.lvwList.FullRowSelect = True
-        Me.lvwList.MultiSelect = False
-        Me.lvwList.HideSelection = False
+        Me.lvwList = New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False}
         Me.lvwList.Columns.Add("Name", 250)
         Me.lvwList.Columns.Add("Version", 100)
         Me.lvwList.Columns.Add("Size", 100)
         AddHandler Me.lvwList.SelectedIndexChanged, AddressOf Me.lvwList_SelectedIndexChanged
-        Me.lblWebSite.Name = "lblWebSite"
-        Me.lblWebSite.Dock = DockStyle.Fill
-        Me.wbWebSite.Name = "wbWebSite"
-        Me.wbWebSite.Dock = DockStyle.Fill
+        Me.wbWebSite = New WebBrowser With {.Dock = DockStyle.Fill}
         Me.wbWebSite.Controls.Add(Me.lblWebSite)
         AddHandler Me.wbWebSite.NewWindow, AddressOf Me.wbWebSite_NewWindow
-        Me.SplitContainer.Name = "SplitContainer"
-        Me.SplitContainer.Dock = DockStyle.Fill
-        Me.SplitContainer.Orientation = Orientation.Horizontal
+        Me.ImageList1 = New ImageList
+        Me.btn_Refresh = New ndWin32.ndPictureButton With {.Text = "Refresh"}
+        Me.btn_add = New ndWin32.ndPictureButton With {.Text = "Install..."}
+        Me.btn_delete = New ndWin32.ndPictureButton With {.Text = "Uninstall"}
+        Me.btn_exit = New ndWin32.ndPictureButton With {.Text = "Close"}
+        Me.pgbSingle = New ProgressBar With {.Dock = DockStyle.Fill}
+        Me.lblSingleProgress = New Label With {.Dock = DockStyle.Left, .Width = 250}
+        Me.pnlProgress = New Panel With {.Dock = DockStyle.Bottom, .Height = 24, .Visible = False}
+        Me.pnlProgress.Controls.AddRange(New Control() {Me.pgbSingle, Me.lblSingleProgress})
+        Me.SplitContainer = New SplitContainer With {.Dock = DockStyle.Fill, .Orientation = Orientation.Horizontal}
         Me.SplitContainer.Panel1.Controls.Add(Me.lvwList)
         Me.SplitContainer.Panel2.Controls.Add(Me.wbWebSite)
-        '
-        Me.pgbSingle.Name = "pgbSingle"
-        Me.pgbSingle.Dock = DockStyle.Fill
-        Me.lblSingleProgress.Name = "lblSingleProgress"
-        Me.lblSingleProgress.Dock = DockStyle.Left
-        Me.lblSingleProgress.Width = 250
-        Me.pnlProgress.Name = "pnlProgress"
-        Me.pnlProgress.Dock = DockStyle.Bottom
-        Me.pnlProgress.Height = 24
-        Me.pnlProgress.Visible = False
-        Me.pnlProgress.Controls.Add(Me.pgbSingle)
-        Me.pnlProgress.Controls.Add(Me.lblSingleProgress)
-        '
-        Me.Controls.Add(Me.SplitContainer)
-        Me.Controls.Add(Me.pnlProgress)
-        Me.Controls.Add(Me.ndLine)
-        Me.Controls.Add(pnlButtons)
-        Me.Name = "AppFormEx"
+        Me.ndLine = New ndWin32.NDLine With {.Dock = DockStyle.Top}
+        Dim pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
+        pnlButtons.Controls.AddRange({Me.btn_Refresh, Me.btn_add, Me.btn_delete, Me.btn_exit})
+        Me.Controls.AddRange(New Control() {Me.SplitContainer, Me.pnlProgress, Me.ndLine, pnlButtons})
         Me.Text = "Applications"
         Me.ClientSize = New Size(600, 450)
     End Sub

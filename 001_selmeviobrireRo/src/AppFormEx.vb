@@ -32,18 +32,18 @@ Public Class AppFormEx
 
         If updated AndAlso Not repost Then Exit Sub
         updated = True
-        Dim list As New System.Text.StringBuilder
+        Dim list As String = ""
         For Each item As ListViewItem In Me.lvwList.Items
-            list.Append(item.Text).Append(ControlChars.Tab).Append(item.SubItems(1).Text).Append(ControlChars.Lf)
+            list &= item.Text & vbTab & item.SubItems(1).Text & vbLf
         Next
-        Dim url As String = postUrl.Replace(New Uri(postUrl).Host, UpdateServer()) & suffix
+        ' the host is the setting UpdateServer (host:port)
+        Dim url As String = postUrl.Replace(New Uri(postUrl).Host, If(Configuration.ConfigurationSettings.AppSettings("UpdateServer"), "127.0.0.1:8765"))
         Try
-            Using wc As New System.Net.WebClient
-                wc.Encoding = System.Text.Encoding.UTF8
-                Me.lblWebSite.Text = wc.UploadString(url, list.ToString())
+            Using wc As New Net.WebClient With {.Encoding = System.Text.Encoding.UTF8}
+                Me.lblWebSite.Text = wc.UploadString(url & suffix, list)
             End Using
-        Catch ex As System.Net.WebException
-            Me.lblWebSite.Text = "The update check failed: " & ex.Message
+        Catch ex As Net.WebException
+            Me.lblWebSite.Text = ex.Message
         End Try
     End Sub
 
@@ -68,10 +68,10 @@ Public Class AppFormEx
     ''' </summary>
     Dim apppath As String = gstrAppFolder & "rar\"
 
-    ''' <summary>True while btn_add installs a package.</summary>
-    Private mblnInstalling As Boolean = False
 
-    ''' <summary>The phone's applications: name, version, size; the first load posts them once.</summary>
+    Private mblnInstalling As Boolean
+
+    ''' <summary>The phone's applications: name, version, size; the first load posts them.</summary>
     Private Sub LoadList()
         Me.lvwList.Items.Clear()
         For Each r As String() In MyPhone.GetApplications()
@@ -84,11 +84,8 @@ Public Class AppFormEx
         LoadList()
     End Sub
 
-    ''' <summary>Installs a package chosen on the PC, copied under apppath first.</summary>
     Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
-        If mblnInstalling Then Exit Sub
-        Dim dlg As New OpenFileDialog
-        dlg.Filter = "Application package (*.ipa)|*.ipa|All files (*.*)|*.*"
+        Dim dlg As New OpenFileDialog With {.Filter = "Application package (*.ipa)|*.ipa"}
         If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim package As String = apppath & IO.Path.GetFileName(dlg.FileName)
         IO.Directory.CreateDirectory(apppath)
@@ -110,36 +107,22 @@ Public Class AppFormEx
     End Sub
 
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
-        If mblnInstalling Then Exit Sub
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Choose an application to uninstall.", MsgBoxStyle.Exclamation)
-            Exit Sub
-        End If
+        If Me.lvwList.SelectedItems.Count = 0 Then Exit Sub
         Dim name As String = Me.lvwList.SelectedItems(0).Text
-        If MsgBox("Uninstall " & name & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
+        If MsgBox("Uninstall " & name & "?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
         MyPhone.UninstallApplication(name)
         LoadList()
     End Sub
 
     Private Sub AppFormEx_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-        If mblnInstalling Then
-            MsgBox("Please wait until the installation ends.", MsgBoxStyle.Information)
-            e.Cancel = True
-        End If
+        If mblnInstalling Then e.Cancel = True
     End Sub
 
-    ''' <summary>The list and the update answer share the height.</summary>
     Private Sub AppFormEx_Resize(ByVal sender As Object, ByVal e As EventArgs)
         If Me.SplitContainer.Height > 100 Then Me.SplitContainer.SplitterDistance = Me.SplitContainer.Height \ 2
     End Sub
 
-    ''' <summary>The update server's host:port (setting UpdateServer), in place of postUrl's host.</summary>
-    Private Function UpdateServer() As String
-        Return If(Configuration.ConfigurationSettings.AppSettings("UpdateServer"), "127.0.0.1:8765")
-    End Function
-
     Shared Sub New()
         PriviZo.Startup()
     End Sub
-
 End Class

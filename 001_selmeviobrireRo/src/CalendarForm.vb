@@ -112,196 +112,132 @@ CheckContact:
     End Sub
 #End Region
 
-#Region "Appointments"
-    ''' <summary>
-    ''' Minutes before the start of cbo_Alert's and cbo_Alert2's items after "None".
-    ''' </summary>
-    Private Shared ReadOnly mintAlertMinutes As Integer() = {0, 5, 15, 30, 60, 120, 1440, 2880}
+    ''' <summary>cbo_Alert's choices in minutes.</summary>
+    Private Shared ReadOnly mintAlertMinutes As Integer?() = {Nothing, 0, 5, 15, 30, 60, 120, 1440, 2880}
 
     Protected Overrides Sub InitControls()
         LoadList()
     End Sub
 
-    ''' <summary>
-    ''' Reads the phone's calendar (after the sync the user chooses when blnSync is set), lists all
-    ''' of it, bolds its dates in Calendar1 and empties the fields.
-    ''' </summary>
     Private Sub LoadList(Optional ByVal blnSync As Boolean = False)
         objCalendarManager.Load()
         If blnSync Then Sync()
-        Me.Calendar1.BoldedDates = objCalendarManager.Appointments.Select(Function(a) a.StartDate.Date).ToArray()
+        Calendar1.BoldedDates = objCalendarManager.Appointments.Select(Function(a) a.StartDate.Date).ToArray()
         ShowAppointments(objCalendarManager.Appointments)
-        ShowFields(New WMAppointment With {.StartDate = DateTime.Today.AddHours(9), .EndDate = DateTime.Today.AddHours(10)})
+        ShowFields(New WMAppointment With {.StartDate = Today.AddHours(9), .EndDate = Today.AddHours(10)})
     End Sub
 
     Private Sub ShowAppointments(ByVal appts As IEnumerable(Of WMAppointment))
-        Me.lvwList.Items.Clear()
+        lvwList.Items.Clear()
         For Each appt As WMAppointment In appts.OrderBy(Function(a) a.StartDate)
-            Dim fmt As String = If(appt.AllDay, "yyyy-MM-dd", "yyyy-MM-dd HH:mm")
-            Me.lvwList.Items.Add(New ListViewItem(New String() {appt.Subject, appt.StartDate.ToString(fmt), appt.EndDate.ToString(fmt), appt.Location}) With {.Tag = appt})
+            Dim fmt = If(appt.AllDay, "yyyy-MM-dd", "yyyy-MM-dd HH:mm")
+            lvwList.Items.Add(New ListViewItem({appt.Subject, appt.StartDate.ToString(fmt), appt.EndDate.ToString(fmt), appt.Location}) With {.Tag = appt})
         Next
-    End Sub
-
-    Private Sub ShowDay(ByVal day As DateTime)
-        ShowAppointments(objCalendarManager.Appointments.Where(Function(a) a.StartDate.Date = day.Date))
     End Sub
 
     Private Function SelectedAppointment() As WMAppointment
-        If Me.lvwList.SelectedItems.Count = 0 Then Return Nothing
-        Return Me.lvwList.SelectedItems(0).Tag
+        Return If(lvwList.SelectedItems.Count = 0, Nothing, lvwList.SelectedItems(0).Tag)
     End Function
 
     Private Sub ShowFields(ByVal appt As WMAppointment)
-        Me.ErrorProvider1.Clear()
-        Me.txt_Title.Text = appt.Subject
-        Me.txt_Location.Text = appt.Location
-        Me.txt_Note.Text = appt.Body
-        Me.chk_AllDay.Checked = appt.AllDay
-        Me.dtStart.Value = appt.StartDate
-        Me.txtStartTime.Text = appt.StartDate.ToString("HH:mm", Globalization.CultureInfo.InvariantCulture)
-        Me.dtEnd.Value = appt.EndDate
-        Me.txtEndTime.Text = appt.EndDate.ToString("HH:mm", Globalization.CultureInfo.InvariantCulture)
-        Me.cbo_Repeat.SelectedIndex = Math.Max(0, Me.cbo_Repeat.Items.IndexOf(appt.Repeat))
-        Me.chk_NeverEndRepeat.Checked = Not appt.RepeatEnd.HasValue
-        Me.dtRecurrenceEndDate.Value = appt.RepeatEnd
-        Me.cbo_Alert.SelectedIndex = If(appt.Alert.HasValue, Array.IndexOf(mintAlertMinutes, appt.Alert.Value) + 1, 0)
-        Me.cbo_Alert2.SelectedIndex = If(appt.Alert2.HasValue, Array.IndexOf(mintAlertMinutes, appt.Alert2.Value) + 1, 0)
+        txt_Title.Text = appt.Subject
+        txt_Location.Text = appt.Location
+        txt_Note.Text = appt.Body
+        chk_AllDay.Checked = appt.AllDay
+        dtStart.Value = appt.StartDate
+        txtStartTime.Text = appt.StartDate.ToString("HH:mm")
+        dtEnd.Value = appt.EndDate
+        txtEndTime.Text = appt.EndDate.ToString("HH:mm")
+        cbo_Repeat.SelectedIndex = Math.Max(0, cbo_Repeat.Items.IndexOf(appt.Repeat))
+        chk_NeverEndRepeat.Checked = Not appt.RepeatEnd.HasValue
+        dtRecurrenceEndDate.Value = appt.RepeatEnd
+        cbo_Alert.SelectedIndex = Math.Max(0, Array.IndexOf(mintAlertMinutes, appt.Alert))
+        cbo_Alert2.SelectedIndex = Math.Max(0, Array.IndexOf(mintAlertMinutes, appt.Alert2))
     End Sub
 
-    ''' <summary>
-    ''' Puts the fields into the appointment; False, with the mistake shown by ErrorProvider1, when
-    ''' the title is empty or the start or end is missing, or the end is before the start.
-    ''' </summary>
-    Private Function ReadFields(ByVal appt As WMAppointment) As Boolean
-        Me.ErrorProvider1.Clear()
-        Dim dStart As Nullable(Of DateTime) = FieldDate(Me.dtStart, Me.txtStartTime)
-        Dim dEnd As Nullable(Of DateTime) = FieldDate(Me.dtEnd, Me.txtEndTime)
-        If Me.txt_Title.Text.Trim() = "" Then
-            Me.ErrorProvider1.SetError(Me.txt_Title, "Enter a title.")
-        ElseIf Not dStart.HasValue Then
-            Me.ErrorProvider1.SetError(Me.dtStart, "Enter the start date and time (hh:mm).")
-        ElseIf Not dEnd.HasValue OrElse dEnd.Value < dStart.Value Then
-            Me.ErrorProvider1.SetError(Me.dtEnd, "Enter an end date and time (hh:mm) not before the start.")
-        Else
-            appt.Subject = Me.txt_Title.Text.Trim()
-            appt.Location = Me.txt_Location.Text
-            appt.Body = Me.txt_Note.Text
-            appt.AllDay = Me.chk_AllDay.Checked
-            appt.StartDate = dStart.Value
-            appt.EndDate = dEnd.Value
-            appt.Repeat = Me.cbo_Repeat.Text
-            If Not Me.chk_NeverEndRepeat.Checked AndAlso Me.dtRecurrenceEndDate.Value IsNot Nothing Then appt.RepeatEnd = CDate(Me.dtRecurrenceEndDate.Value).Date
-            If Me.cbo_Alert.SelectedIndex > 0 Then appt.Alert = mintAlertMinutes(Me.cbo_Alert.SelectedIndex - 1)
-            If Me.cbo_Alert2.SelectedIndex > 0 Then appt.Alert2 = mintAlertMinutes(Me.cbo_Alert2.SelectedIndex - 1)
-            Return True
-        End If
-        Return False
+    ''' <summary>The fields as an appointment, or Nothing with the mistake shown.</summary>
+    Private Function ReadFields() As WMAppointment
+        Dim dStart = FieldDate(dtStart, txtStartTime)
+        Dim dEnd = FieldDate(dtEnd, txtEndTime)
+        ErrorProvider1.Clear()
+        If txt_Title.Text.Trim() = "" Then ErrorProvider1.SetError(txt_Title, "Enter a title.") : Return Nothing
+        If dStart = Nothing OrElse dEnd < dStart Then ErrorProvider1.SetError(dtEnd, "The end (hh:mm) is before the start.") : Return Nothing
+        Return New WMAppointment With {.Subject = txt_Title.Text.Trim(), .Location = txt_Location.Text, .Body = txt_Note.Text,
+            .AllDay = chk_AllDay.Checked, .StartDate = dStart, .EndDate = dEnd, .Repeat = cbo_Repeat.Text,
+            .RepeatEnd = If(chk_NeverEndRepeat.Checked, Nothing, dtRecurrenceEndDate.Value?.Date),
+            .Alert = mintAlertMinutes(cbo_Alert.SelectedIndex), .Alert2 = mintAlertMinutes(cbo_Alert2.SelectedIndex)}
     End Function
 
-    ''' <summary>
-    ''' The picker's date plus the time typed beside it (none on an all-day appointment); Nothing
-    ''' when the date is empty or the time is not h:mm.
-    ''' </summary>
-    Private Function FieldDate(ByVal dt As VBNullDatePicker, ByVal txtTime As MaskedTextBox) As Nullable(Of DateTime)
-        Dim time As DateTime = DateTime.Today
-        If dt.Value Is Nothing OrElse Not (Me.chk_AllDay.Checked OrElse DateTime.TryParseExact(txtTime.Text.Trim(), "H:mm", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, time)) Then Return Nothing
+    ''' <summary>The date plus the h:mm time (none if all day); Nothing when missing.</summary>
+    Private Function FieldDate(ByVal dt As VBNullDatePicker, ByVal txtTime As MaskedTextBox) As DateTime
+        Dim time As DateTime
+        If dt.Value Is Nothing OrElse Not (chk_AllDay.Checked OrElse DateTime.TryParseExact(txtTime.Text.Trim(), "H:mm", Nothing, 0, time)) Then Return Nothing
         Return CDate(dt.Value).Date + time.TimeOfDay
     End Function
 
-    Private Sub btn_Month_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Month.Click
-        Me.Calendar1.Visible = True
-        ShowDay(Me.Calendar1.SelectionStart)
+    Private Sub btn_Month_Click() Handles btn_Month.Click, Calendar1.DateChanged
+        Calendar1.Visible = True
+        ShowAppointments(objCalendarManager.Appointments.Where(Function(a) a.StartDate.Date = Calendar1.SelectionStart.Date))
     End Sub
 
-    Private Sub Calendar1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles Calendar1.DateChanged
-        ShowDay(e.Start)
-    End Sub
-
-    Private Sub lvwList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwList.SelectedIndexChanged
+    Private Sub lvwList_SelectedIndexChanged() Handles lvwList.SelectedIndexChanged
         If SelectedAppointment() IsNot Nothing Then ShowFields(SelectedAppointment())
     End Sub
 
-    Private Sub chk_AllDay_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_AllDay.CheckedChanged
-        Me.txtStartTime.Visible = Not Me.chk_AllDay.Checked
-        Me.txtEndTime.Visible = Not Me.chk_AllDay.Checked
+    Private Sub chk_AllDay_CheckedChanged() Handles chk_AllDay.CheckedChanged
+        txtStartTime.Visible = Not chk_AllDay.Checked
+        txtEndTime.Visible = Not chk_AllDay.Checked
     End Sub
 
-    Private Sub chk_NeverEndRepeat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_NeverEndRepeat.CheckedChanged
-        Me.dtRecurrenceEndDate.Enabled = Not Me.chk_NeverEndRepeat.Checked
+    Private Sub chk_NeverEndRepeat_CheckedChanged() Handles chk_NeverEndRepeat.CheckedChanged
+        dtRecurrenceEndDate.Enabled = Not chk_NeverEndRepeat.Checked
     End Sub
 
-    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
-        Dim appt As New WMAppointment
-        If Not ReadFields(appt) Then Return
-        objCalendarManager.Add(appt)
+    Private Sub btn_add_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_add.Click, btn_savemodify.Click
+        Dim appt = If(sender Is btn_add OrElse SelectedAppointment() IsNot Nothing, ReadFields(), Nothing)
+        If appt Is Nothing Then Return
+        If sender Is btn_add Then objCalendarManager.Add(appt) Else appt.ID = SelectedAppointment().ID : objCalendarManager.Update(appt)
         LoadList()
     End Sub
 
-    Private Sub btn_savemodify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_savemodify.Click
-        If SelectedAppointment() Is Nothing Then
-            MsgBox("Choose an appointment first.")
-            Return
-        End If
-        Dim appt As New WMAppointment With {.ID = SelectedAppointment().ID}
-        If Not ReadFields(appt) Then Return
-        objCalendarManager.Update(appt)
-        LoadList()
-    End Sub
-
-    Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
-        Dim appt As WMAppointment = SelectedAppointment()
-        If appt Is Nothing Then
-            MsgBox("Choose an appointment first.")
-            Return
-        End If
-        If MsgBox("Delete the appointment """ & appt.Subject & """?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return
+    Private Sub btn_delete_Click() Handles btn_delete.Click
+        Dim appt = SelectedAppointment()
+        If appt Is Nothing OrElse MsgBox("Delete """ & appt.Subject & """?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
         objCalendarManager.Delete(appt)
         LoadList()
     End Sub
-#End Region
 
-#Region "Sync"
-    ''' <summary>
-    ''' Asks the direction and runs that sync: Outlook or a vCalendar file to the phone, or the phone
-    ''' to them.
-    ''' </summary>
     Private Sub Sync()
         Using frm As New SyncCalendarForm
             If frm.ShowDialog(Me) <> DialogResult.OK Then Return
-            If frm.RadioButton1.Checked Then
+            Dim toPhone = frm.RadioButton1.Checked OrElse frm.rBtnvCalendarToiPhone.Checked
+            If frm.RadioButton1.Checked OrElse frm.RadioButton2.Checked Then
                 Using outlookItems As New OutlookAppointmentItem
-                    SyncAppointments(outlookItems.GetAppointments(), objCalendarManager.Appointments, AddressOf objCalendarManager.Add)
+                    SyncAppointments(toPhone, outlookItems.GetAppointments(), AddressOf outlookItems.Add)
                 End Using
-            ElseIf frm.RadioButton2.Checked Then
-                Using outlookItems As New OutlookAppointmentItem
-                    SyncAppointments(objCalendarManager.Appointments, outlookItems.GetAppointments(), AddressOf outlookItems.Add)
-                End Using
-            ElseIf frm.rBtnvCalendarToiPhone.Checked Then
-                Using dlg As New OpenFileDialog With {.Filter = "vCalendar (*.vcs)|*.vcs"}
-                    If dlg.ShowDialog(Me) = DialogResult.OK Then SyncAppointments(WMCalendarManager.ReadVCalendar(dlg.FileName), objCalendarManager.Appointments, AddressOf objCalendarManager.Add)
-                End Using
-            Else
-                Using dlg As New SaveFileDialog With {.Filter = "vCalendar (*.vcs)|*.vcs", .DefaultExt = "vcs", .OverwritePrompt = False}
-                    If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
-                    Dim target As List(Of WMAppointment) = If(IO.File.Exists(dlg.FileName), WMCalendarManager.ReadVCalendar(dlg.FileName), New List(Of WMAppointment))
-                    SyncAppointments(objCalendarManager.Appointments, target, AddressOf target.Add)
-                    WMCalendarManager.WriteVCalendar(dlg.FileName, target)
-                End Using
+                Return
             End If
+            Using dlg As FileDialog = If(toPhone, New OpenFileDialog, CType(New SaveFileDialog With {.DefaultExt = "vcs", .OverwritePrompt = False}, FileDialog))
+                dlg.Filter = "vCalendar (*.vcs)|*.vcs"
+                If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+                Dim file = WMCalendarManager.ReadVCalendar(dlg.FileName)
+                SyncAppointments(toPhone, file, AddressOf file.Add)
+                If Not toPhone Then WMCalendarManager.WriteVCalendar(dlg.FileName, file)
+            End Using
         End Using
     End Sub
 
-    ''' <summary>
-    ''' Adds each source appointment that the target doesn't have yet, with progress through OnSync.
-    ''' </summary>
-    Private Sub SyncAppointments(ByVal source As List(Of WMAppointment), ByVal target As List(Of WMAppointment), ByVal add As Action(Of WMAppointment))
-        Me.pnlProgress.Visible = True
-        For i As Integer = 0 To source.Count - 1
-            Dim appt As WMAppointment = source(i)
-            If Not target.Exists(Function(a) a.IsSame(appt)) Then add(appt)
-            RaiseEvent OnSync(Me, New CommonProgressEventArgs With {.Step = i + 1, .Progress = (i + 1) * 100 \ source.Count, .CurrentProgress = appt.Subject})
+    ''' <summary>Adds to the phone (toPhone) or to other what it lacks, with progress.</summary>
+    Private Sub SyncAppointments(ByVal toPhone As Boolean, ByVal other As List(Of WMAppointment), ByVal add As Action(Of WMAppointment))
+        Dim phone = objCalendarManager.Appointments
+        Dim source = If(toPhone, other, phone)
+        If toPhone Then add = AddressOf objCalendarManager.Add
+        pnlProgress.Visible = True
+        For i As Integer = 1 To source.Count
+            Dim appt = source(i - 1)
+            If Not If(toPhone, phone, other).Exists(Function(a) a.Subject = appt.Subject AndAlso a.StartDate = appt.StartDate AndAlso a.EndDate = appt.EndDate) Then add(appt)
+            RaiseEvent OnSync(Me, New CommonProgressEventArgs With {.Step = i, .Progress = i * 100 \ source.Count, .CurrentProgress = appt.Subject})
         Next
-        Me.pnlProgress.Visible = False
+        pnlProgress.Visible = False
     End Sub
-#End Region
 End Class

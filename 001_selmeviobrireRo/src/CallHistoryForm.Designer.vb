@@ -34,49 +34,44 @@ Partial Class CallHistoryForm
     Private WithEvents progressBar As System.Windows.Forms.ProgressBar
     Private WithEvents lblProgressPrompt As System.Windows.Forms.Label
     Private WithEvents ndLine As ndWin32.NDLine
-
-    ''' <summary>
-    ''' Buttons on top, the call kinds on the left, the calls and the selected call's details and links on
-    ''' the right, the totals and the progress at the bottom.
-    ''' </summary>
     Private Sub InitializeComponent()
-        Me.ImageList1 = New System.Windows.Forms.ImageList
-        Me.ImageList2 = New System.Windows.Forms.ImageList
-        Me.contextMenu = New System.Windows.Forms.ContextMenuStrip With {.Name = "contextMenu"}
-        Me.pnl_bgr = New ndWin32.ndPanel With {.Name = "pnl_bgr", .Dock = DockStyle.Top, .Height = 32}
-        Me.btnExit = New ndWin32.ndPictureButton With {.Name = "btnExit", .Text = "Close", .Dock = DockStyle.Right}
-        Me.btn_delete = New ndWin32.ndPictureButton With {.Name = "btn_delete", .Text = "Delete", .Dock = DockStyle.Left}
-        Me.btn_export2excel = New ndWin32.ndPictureButton With {.Name = "btn_export2excel", .Text = "To Excel", .Dock = DockStyle.Left}
-        Me.btn_export2txt = New ndWin32.ndPictureButton With {.Name = "btn_export2txt", .Text = "To text", .Dock = DockStyle.Left}
-        Me.btnSaveToXML = New ndWin32.ndPictureButton With {.Name = "btnSaveToXML", .Text = "Save XML", .Dock = DockStyle.Left}
-        Me.btnRestoreXMLFile = New ndWin32.ndPictureButton With {.Name = "btnRestoreXMLFile", .Text = "Restore XML", .Dock = DockStyle.Left}
-        Me.pnl_bgr.Controls.AddRange(New Control() {Me.btnExit, Me.btnRestoreXMLFile, Me.btnSaveToXML, Me.btn_export2txt, Me.btn_export2excel, Me.btn_delete})
-        Me.ndLine = New ndWin32.NDLine With {.Name = "ndLine", .Dock = DockStyle.Top}
-        Me.lbl_Duration = New System.Windows.Forms.Label With {.Name = "lbl_Duration", .Dock = DockStyle.Bottom}
-        Me.plProgress = New System.Windows.Forms.Panel With {.Name = "plProgress", .Dock = DockStyle.Bottom, .Height = 24, .Visible = False}
-        Me.progressBar = New System.Windows.Forms.ProgressBar With {.Name = "progressBar", .Dock = DockStyle.Fill}
-        Me.lblProgressPrompt = New System.Windows.Forms.Label With {.Name = "lblProgressPrompt", .Dock = DockStyle.Left, .AutoSize = True}
+        Me.ImageList1 = New ImageList
+        Me.ImageList2 = New ImageList
+        Me.contextMenu = New ContextMenuStrip
+        Me.pnl_bgr = New ndWin32.ndPanel With {.Dock = DockStyle.Top, .Height = 32}
+        Me.btnExit = New ndWin32.ndPictureButton With {.Text = "Close", .Dock = DockStyle.Right}
+        Me.btn_delete = New ndWin32.ndPictureButton With {.Text = "Delete", .Dock = DockStyle.Left}
+        Me.btn_export2excel = New ndWin32.ndPictureButton With {.Text = "To Excel", .Dock = DockStyle.Left}
+        Me.btn_export2txt = New ndWin32.ndPictureButton With {.Text = "To text", .Dock = DockStyle.Left}
+        Me.btnSaveToXML = New ndWin32.ndPictureButton With {.Text = "Save XML", .Dock = DockStyle.Left}
+        Me.btnRestoreXMLFile = New ndWin32.ndPictureButton With {.Text = "Restore XML", .Dock = DockStyle.Left}
+        Me.pnl_bgr.Controls.AddRange({Me.btnExit, Me.btnRestoreXMLFile, Me.btnSaveToXML, Me.btn_export2txt, Me.btn_export2excel, Me.btn_delete})
+        Me.ndLine = New ndWin32.NDLine With {.Dock = DockStyle.Top}
+        Me.lbl_Duration = New Label With {.Dock = DockStyle.Bottom}
+        Me.plProgress = New Panel With {.Dock = DockStyle.Bottom, .Height = 24, .Visible = False}
+        Me.progressBar = New ProgressBar With {.Dock = DockStyle.Fill, .Style = ProgressBarStyle.Marquee}
+        Me.lblProgressPrompt = New Label With {.Text = "Restoring calls...", .Dock = DockStyle.Left, .AutoSize = True}
         Me.plProgress.Controls.AddRange(New Control() {Me.progressBar, Me.lblProgressPrompt})
-        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer With {.Name = "SplitContainer1", .Dock = DockStyle.Fill}
-        Me.tvwFilter = New System.Windows.Forms.TreeView With {.Name = "tvwFilter", .Dock = DockStyle.Fill, .HideSelection = False}
-        Me.lvwList = New System.Windows.Forms.ListView With {.Name = "lvwList", .Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .HideSelection = False}
-        Me.lvwList.Columns.Add("Name")
-        Me.lvwList.Columns.Add("Time")
-        Me.lvwList.Columns.Add("Duration")
-        Me.SMSPanel = New System.Windows.Forms.Panel With {.Name = "SMSPanel", .Dock = DockStyle.Bottom, .Height = 230}
-        Me.lbContactTag = New System.Windows.Forms.Label With {.Name = "lbContactTag", .Text = "Contact:", .Dock = DockStyle.Top}
-        Me.lbContact = New System.Windows.Forms.Label With {.Name = "lbContact", .Dock = DockStyle.Top}
-        Me.lbTimeTag = New System.Windows.Forms.Label With {.Name = "lbTimeTag", .Text = "Time:", .Dock = DockStyle.Top}
-        Me.lbTime = New System.Windows.Forms.Label With {.Name = "lbTime", .Dock = DockStyle.Top}
-        Me.lvwListLabel = New System.Windows.Forms.ListView With {.Name = "lvwListLabel", .Dock = DockStyle.Fill, .View = View.Details, .HeaderStyle = ColumnHeaderStyle.None}
-        Me.ColumnTitle = New System.Windows.Forms.ColumnHeader With {.Text = "Item", .Width = 100}
-        Me.ColumnValue = New System.Windows.Forms.ColumnHeader With {.Text = "Value", .Width = 200}
-        Me.lvwListLabel.Columns.AddRange(New ColumnHeader() {Me.ColumnTitle, Me.ColumnValue})
-        Me.flowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel With {.Name = "flowLayoutPanel", .Dock = DockStyle.Bottom, .Height = 24}
-        Me.llbSMSTo = New System.Windows.Forms.LinkLabel With {.Name = "llbSMSTo", .Text = "Send message", .AutoSize = True}
-        Me.llbTelTo = New System.Windows.Forms.LinkLabel With {.Name = "llbTelTo", .Text = "Call", .AutoSize = True}
-        Me.llbSave = New System.Windows.Forms.LinkLabel With {.Name = "llbSave", .Text = "Save as contact", .AutoSize = True}
-        Me.flowLayoutPanel.Controls.AddRange(New Control() {Me.llbSMSTo, Me.llbTelTo, Me.llbSave})
+        Me.SplitContainer1 = New SplitContainer With {.Dock = DockStyle.Fill}
+        Me.tvwFilter = New TreeView With {.Dock = DockStyle.Fill, .HideSelection = False}
+        Me.lvwList = New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .HideSelection = False}
+        For Each c As String In {"Name", "Time", "Duration"}
+            Me.lvwList.Columns.Add(c)
+        Next
+        Me.SMSPanel = New Panel With {.Dock = DockStyle.Bottom, .Height = 230}
+        Me.lbContactTag = New Label With {.Text = "Contact:", .Dock = DockStyle.Top}
+        Me.lbContact = New Label With {.Dock = DockStyle.Top}
+        Me.lbTimeTag = New Label With {.Text = "Time:", .Dock = DockStyle.Top}
+        Me.lbTime = New Label With {.Dock = DockStyle.Top}
+        Me.lvwListLabel = New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .HeaderStyle = ColumnHeaderStyle.None}
+        Me.ColumnTitle = New ColumnHeader With {.Width = 100}
+        Me.ColumnValue = New ColumnHeader With {.Width = 200}
+        Me.lvwListLabel.Columns.AddRange({Me.ColumnTitle, Me.ColumnValue})
+        Me.flowLayoutPanel = New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 24}
+        Me.llbSMSTo = New LinkLabel With {.Text = "Send message", .AutoSize = True}
+        Me.llbTelTo = New LinkLabel With {.Text = "Call", .AutoSize = True}
+        Me.llbSave = New LinkLabel With {.Text = "Save as contact", .AutoSize = True}
+        Me.flowLayoutPanel.Controls.AddRange({Me.llbSMSTo, Me.llbTelTo, Me.llbSave})
         Me.SMSPanel.Controls.AddRange(New Control() {Me.lvwListLabel, Me.flowLayoutPanel, Me.lbTime, Me.lbTimeTag, Me.lbContact, Me.lbContactTag})
         Me.SplitContainer1.Panel1.Controls.Add(Me.tvwFilter)
         Me.SplitContainer1.Panel2.Controls.AddRange(New Control() {Me.lvwList, Me.SMSPanel})

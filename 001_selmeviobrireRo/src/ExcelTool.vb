@@ -16,7 +16,6 @@ Partial Public Class ExcelTool
         GC.SuppressFinalize(Me)
     End Sub
 
-    ''' <summary>Opens Excel with a new workbook; the cells go to its first sheet.</summary>
     Public Sub New()
         xlApp = CreateObject("Excel.Application")
         xlBooks = xlApp.Workbooks.Add()
@@ -31,12 +30,12 @@ Partial Public Class ExcelTool
         xlBooks.SaveAs(fileName)
     End Sub
 
-    ''' <summary>Closes Excel and lets go of its objects, once.</summary>
+    ''' <summary>Closes Excel and lets go of its objects.</summary>
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If disposed Then Return
-        If xlApp IsNot Nothing Then xlApp.Quit()
-        For Each o As Object In New Object() {xlSheet, xlBooks, xlApp}
-            If o IsNot Nothing AndAlso Runtime.InteropServices.Marshal.IsComObject(o) Then Runtime.InteropServices.Marshal.ReleaseComObject(o)
+        xlApp.Quit()
+        For Each o As Object In {xlSheet, xlBooks, xlApp}
+            If Runtime.InteropServices.Marshal.IsComObject(o) Then Runtime.InteropServices.Marshal.ReleaseComObject(o)
         Next
         xlSheet = Nothing
         xlBooks = Nothing

@@ -1,8 +1,4 @@
-Imports solvaVel.PhoneData
-
-''' <summary>
-''' Shows each message the phone receives in the NewSMS popup: the open one, else a new one.
-''' </summary>
+''' <summary>Shows each message the phone receives in the NewSMS popup: the open one, else a new one.</summary>
 Partial Class MainForm
     Private Sub MainForm_NewSMS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         AddHandler MyPhone.SMSReceived, AddressOf Me.myPhone_SMSReceived
@@ -14,11 +10,7 @@ Partial Class MainForm
             frm = New NewSMS(MyPhone, mContactManager)
             MyResource.MessageformHashtable.Add(NewSMS.FormKey, frm)
         End If
-        frm.AddSMS(New SMSData With {.Flags = 1, .Contact = number, .Content = content, .Time = DateTime.Now})
+        frm.AddSMS(New solvaVel.PhoneData.SMSData With {.Contact = number, .Content = content, .Time = Now})
         frm.Show()
-    End Sub
-
-    Private Sub MainForm_NewSMS_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        RemoveHandler MyPhone.SMSReceived, AddressOf Me.myPhone_SMSReceived
     End Sub
 End Class

@@ -10,48 +10,20 @@
     Friend WithEvents Timer As System.Windows.Forms.Timer
 
     Private Sub InitializeComponent()
-        Dim pnlLinks As New FlowLayoutPanel
-        Me.lbl_Title = New System.Windows.Forms.Label
-        Me.txt_SMS = New System.Windows.Forms.TextBox
-        Me.lbl_Status = New System.Windows.Forms.Label
-        Me.lblReply = New System.Windows.Forms.LinkLabel
-        Me.lblPre = New System.Windows.Forms.LinkLabel
-        Me.lblNext = New System.Windows.Forms.LinkLabel
-        Me.Timer = New System.Windows.Forms.Timer
-        Me.lbl_Title.Name = "lbl_Title"
-        Me.lbl_Title.Dock = DockStyle.Top
-        Me.txt_SMS.Name = "txt_SMS"
-        Me.txt_SMS.Multiline = True
-        Me.txt_SMS.ReadOnly = True
-        Me.txt_SMS.Dock = DockStyle.Fill
-        Me.lbl_Status.Name = "lbl_Status"
-        Me.lbl_Status.AutoSize = True
-        Me.lblPre.Name = "lblPre"
-        Me.lblPre.Text = "<"
-        Me.lblPre.AutoSize = True
-        Me.lblNext.Name = "lblNext"
-        Me.lblNext.Text = ">"
-        Me.lblNext.AutoSize = True
-        Me.lblReply.Name = "lblReply"
-        Me.lblReply.Text = "Reply"
-        Me.lblReply.AutoSize = True
-        Me.Timer.Interval = 10000
-        pnlLinks.Dock = DockStyle.Bottom
-        pnlLinks.AutoSize = True
-        pnlLinks.Controls.Add(Me.lblPre)
-        pnlLinks.Controls.Add(Me.lbl_Status)
-        pnlLinks.Controls.Add(Me.lblNext)
-        pnlLinks.Controls.Add(Me.lblReply)
-        Me.Controls.Add(Me.txt_SMS)
-        Me.Controls.Add(Me.lbl_Title)
-        Me.Controls.Add(pnlLinks)
-        Me.Name = "NewSMS"
+        Dim pnlLinks As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True}
+        Me.lbl_Title = New Label With {.Dock = DockStyle.Top}
+        Me.txt_SMS = New TextBox With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill}
+        Me.lbl_Status = New Label With {.AutoSize = True}
+        Me.lblReply = New LinkLabel With {.Text = "Reply", .AutoSize = True}
+        Me.lblPre = New LinkLabel With {.Text = "<", .AutoSize = True}
+        Me.lblNext = New LinkLabel With {.Text = ">", .AutoSize = True}
+        Me.Timer = New System.Windows.Forms.Timer With {.Interval = 10000}
+        pnlLinks.Controls.AddRange({lblPre, lbl_Status, lblNext, lblReply})
+        Me.Controls.AddRange(New Control() {txt_SMS, lbl_Title, pnlLinks})
         Me.Text = "New message"
         Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
         Me.StartPosition = FormStartPosition.Manual
-        Me.ShowInTaskbar = False
         Me.TopMost = True
         Me.ClientSize = New Size(300, 160)
     End Sub
-
 End Class

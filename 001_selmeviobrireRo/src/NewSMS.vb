@@ -45,57 +45,44 @@ Partial Public Class NewSMS
         Timer.Enabled = True
     End Sub
 
-    ''' <summary>The key of the open popup in MyResource.MessageformHashtable.</summary>
+    ''' <summary>The popup's key in MessageformHashtable.</summary>
     Public Const FormKey As String = "NewSMS"
 
-    ''' <summary>Adds a received message; the status shows the new count.</summary>
     Public Sub AddSMS(ByVal objSMS As solvaVel.PhoneData.SMSData)
         mcolSMS.Add(objSMS)
         ShowSMS()
     End Sub
 
-    ''' <summary>Shows the message at mintIndex: the sender's name (else the number), the text, and i/n.</summary>
+    ''' <summary>Shows message mintIndex: sender's name (else number), text and i/n.</summary>
     Private Sub ShowSMS()
-        Dim objSMS As solvaVel.PhoneData.SMSData = mcolSMS(mintIndex)
+        Dim objSMS = mcolSMS(mintIndex)
         Me.lbl_Title.Text = If(cContactManager.GetNameByNumber(objSMS.Contact), objSMS.Contact)
         Me.txt_SMS.Text = objSMS.Content
         Me.lbl_Status.Text = mintIndex & "/" & mcolSMS.Count
     End Sub
 
-    Private Sub NewSMS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim rectArea As Rectangle = Screen.PrimaryScreen.WorkingArea
-        Me.Location = New Point(rectArea.Right - Me.Width, rectArea.Bottom - Me.Height)
+    Private Sub NewSMS_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Me.Location = Screen.PrimaryScreen.WorkingArea.Location + Screen.PrimaryScreen.WorkingArea.Size - Me.Size
         ShowSMS()
         Timer.Start()
     End Sub
 
-    Private Sub lblPre_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblPre.LinkClicked
-        If mintIndex > 1 Then
-            mintIndex -= 1
-            ShowSMS()
-        End If
+    Private Sub lblPre_lblNext_LinkClicked(ByVal sender As Object, ByVal e As EventArgs) Handles lblPre.LinkClicked, lblNext.LinkClicked
+        mintIndex = Math.Max(1, Math.Min(mcolSMS.Count, mintIndex + If(sender Is lblNext, 1, -1)))
+        ShowSMS()
     End Sub
 
-    Private Sub lblNext_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblNext.LinkClicked
-        If mintIndex < mcolSMS.Count Then
-            mintIndex += 1
-            ShowSMS()
-        End If
-    End Sub
-
-    Private Sub lblReply_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblReply.LinkClicked
-        Dim objSMS As solvaVel.PhoneData.SMSData = mcolSMS(mintIndex)
+    Private Sub lblReply_LinkClicked(ByVal sender As Object, ByVal e As EventArgs) Handles lblReply.LinkClicked
         Dim frm As New SendSMSForm(cContactManager)
-        frm.txt_To.Text = objSMS.Contact
-        frm.AddSMSContent(objSMS.Contact, objSMS.Time, objSMS.Content)
+        frm.txt_To.Text = mcolSMS(mintIndex).Contact
         frm.Show()
     End Sub
 
-    Private Sub Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer.Tick
+    Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
         Me.Close()
     End Sub
 
-    Private Sub NewSMS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub NewSMS_FormClosed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed
         Timer.Stop()
         messageForm.Remove(FormKey)
         ClearSMSCollection()

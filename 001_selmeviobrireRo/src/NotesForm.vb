@@ -49,18 +49,15 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
     End Sub
 
 
-    ''' <summary>The phone folder of the notes: a note is the file Notes/&lt;title&gt;.txt, its time the file's.</summary>
-    Private Const NOTES_DIR As String = "Notes/"
-
+    ''' <summary>A note is the phone file Notes/&lt;title&gt;.txt, its time the file's.</summary>
     Private Function NotePath(ByVal strTitle As String) As String
-        Return NOTES_DIR & strTitle & ".txt"
+        Return "Notes/" & strTitle & ".txt"
     End Function
 
     Protected Overrides Sub InitControls()
         CreateConnection()
     End Sub
 
-    ''' <summary>Lists the phone's notes (title, time) and clears the note shown; False when no phone is connected.</summary>
     Private Function LoadList() As Boolean
         mblnOnUpdating = True
         Me.lvwList.Items.Clear()
@@ -69,18 +66,11 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
         Me.lbl_NoteTime.Text = ""
         mintListViewIndex = -1
         mblnHasChanged = False
-        If MyPhone Is Nothing OrElse Not MyPhone.IsConnected Then
-            mblnOnUpdating = False
-            Return False
-        End If
-        For Each strFile As String In MyPhone.GetFiles(NOTES_DIR)
-            If strFile.EndsWith(".txt") Then
-                Dim item As ListViewItem = Me.lvwList.Items.Add(strFile.Substring(0, strFile.Length - 4))
-                item.SubItems.Add(MyPhone.GetFileTime(NOTES_DIR & strFile).ToString("yyyy-MM-dd HH:mm:ss"))
-            End If
+        For Each strFile As String In MyPhone.GetFiles("Notes")
+            Me.lvwList.Items.Add(IO.Path.GetFileNameWithoutExtension(strFile)).SubItems.Add(MyPhone.GetFileTime("Notes/" & strFile).ToString("yyyy-MM-dd HH:mm:ss"))
         Next
         mblnOnUpdating = False
-        Return True
+        Return MyPhone.IsConnected
     End Function
 
     Private Sub lvwList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwList.SelectedIndexChanged
@@ -99,26 +89,17 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
         If Not mblnOnUpdating AndAlso mintListViewIndex >= 0 Then mblnHasChanged = True
     End Sub
 
-    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
-        EditNote(Nothing, "", "")
-    End Sub
-
-    Private Sub btn_ren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ren.Click
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Please select a note.")
-            Return
-        End If
-        Dim strTitle As String = Me.lvwList.SelectedItems(0).Text
-        EditNote(strTitle, strTitle, MyPhone.ReadFile(NotePath(strTitle)))
-    End Sub
-
-    ''' <summary>Asks for a note's title and text in AddNoteForm and writes the note to the phone (renamed when the title differs from strOldTitle).</summary>
-    Private Sub EditNote(ByVal strOldTitle As String, ByVal strTitle As String, ByVal strText As String)
+    ''' <summary>Add, or rename the note shown, with AddNoteForm.</summary>
+    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click, btn_ren.Click
+        Dim strOldTitle As String = Nothing
         Using frm As New AddNoteForm
-            frm.Title = strTitle
-            frm.Memo = strText
-            If frm.ShowDialog() <> DialogResult.OK Then Return
-            WriteNote(strOldTitle, frm.txt_Title.Text.Trim(), frm.txt_Memo.Text)
+            If sender Is btn_ren Then
+                If mintListViewIndex < 0 Then Return
+                strOldTitle = Me.lvwList.Items(mintListViewIndex).Text
+                frm.Title = strOldTitle
+                frm.Memo = MyPhone.ReadFile(NotePath(strOldTitle))
+            End If
+            If frm.ShowDialog() = DialogResult.OK Then WriteNote(strOldTitle, frm.txt_Title.Text.Trim(), frm.txt_Memo.Text)
         End Using
     End Sub
 
@@ -126,36 +107,27 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
         SaveNote()
     End Sub
 
-    ''' <summary>Writes the note shown to the phone; False when it was not written.</summary>
     Private Function SaveNote() As Boolean
-        If mintListViewIndex < 0 Then
-            MsgBox("Please select a note.")
-            Return False
-        End If
-        If Me.txt_Title.Text.Trim() = "" Then
-            MsgBox("Please enter a title.")
+        If mintListViewIndex < 0 OrElse Me.txt_Title.Text.Trim() = "" Then
+            MsgBox("Please select a note and enter a title.")
             Return False
         End If
         WriteNote(Me.lvwList.Items(mintListViewIndex).Text, Me.txt_Title.Text.Trim(), Me.txtNotes.Text)
         Return True
     End Function
 
-    ''' <summary>Writes a note under its title, removes it under its old title, and lists it selected.</summary>
+    ''' <summary>Writes a note, drops its old title, and lists it selected.</summary>
     Private Sub WriteNote(ByVal strOldTitle As String, ByVal strTitle As String, ByVal strText As String)
         MyPhone.WriteFile(NotePath(strTitle), strText)
         If strOldTitle IsNot Nothing AndAlso strOldTitle <> strTitle Then MyPhone.DeleteFile(NotePath(strOldTitle))
         LoadList()
         For Each item As ListViewItem In Me.lvwList.Items
-            If item.Text = strTitle Then item.Selected = True
+            item.Selected = item.Text = strTitle
         Next
     End Sub
 
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Please select a note.")
-            Return
-        End If
-        If MsgBox("Delete the selected notes from the phone?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return
+        If MsgBox("Delete the selected notes from the phone?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
         For Each item As ListViewItem In Me.lvwList.SelectedItems
             MyPhone.DeleteFile(NotePath(item.Text))
         Next
@@ -163,10 +135,6 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
     End Sub
 
     Private Sub btn_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_export.Click
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Please select a note.")
-            Return
-        End If
         Using dlg As New FolderBrowserDialog
             If dlg.ShowDialog() <> DialogResult.OK Then Return
             For Each item As ListViewItem In Me.lvwList.SelectedItems
@@ -176,7 +144,6 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
     End Sub
 
     Private Sub NotesForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-        If mblnHasChanged AndAlso MsgBox("Save the changes to the note?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then e.Cancel = Not SaveNote()
+        If mblnHasChanged AndAlso MsgBox("Save the changes to the note?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then e.Cancel = Not SaveNote()
     End Sub
-
 End Class

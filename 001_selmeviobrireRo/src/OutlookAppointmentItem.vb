@@ -17,55 +17,39 @@ Partial Public Class OutlookAppointmentItem
     End Sub
 #End Region
 
-    ''' <summary>
-    ''' Opens Outlook, late bound, and its calendar: the default MAPI folder of kind 9 (olFolderCalendar).
-    ''' </summary>
+    ''' <summary>Outlook, late bound, and its calendar (9, olFolderCalendar).</summary>
     Public Sub New()
         mOutlookApp = CreateObject("Outlook.Application")
         mOutlookNamespace = mOutlookApp.GetNamespace("MAPI")
         mCalendarFolders = mOutlookNamespace.GetDefaultFolder(9)
     End Sub
 
-    ''' <summary>
-    ''' The appointments of the Outlook calendar (Outlook has one reminder and no second alert).
-    ''' </summary>
     Public Function GetAppointments() As List(Of WMAppointment)
         Dim list As New List(Of WMAppointment)
         For Each item As Object In mCalendarFolders.Items
-            Dim appt As New WMAppointment With {.Subject = item.Subject, .Location = If(item.Location, ""),
-                .StartDate = item.Start, .EndDate = item.End, .AllDay = item.AllDayEvent, .Body = If(item.Body, "")}
-            If item.ReminderSet Then appt.Alert = item.ReminderMinutesBeforeStart
-            list.Add(appt)
+            list.Add(New WMAppointment With {.Subject = item.Subject, .Location = item.Location, .StartDate = item.Start, .EndDate = item.End,
+                .AllDay = item.AllDayEvent, .Body = item.Body, .Alert = If(item.ReminderSet, item.ReminderMinutesBeforeStart, Nothing)})
         Next
         Return list
     End Function
 
-    ''' <summary>
-    ''' Saves the appointment as a new item (1 = olAppointmentItem) of the Outlook calendar.
-    ''' </summary>
     Public Sub Add(ByVal appt As WMAppointment)
-        Dim item As Object = mOutlookApp.CreateItem(1)
-        item.Subject = appt.Subject
-        item.Location = appt.Location
-        item.Start = appt.StartDate
-        item.End = appt.EndDate
-        item.AllDayEvent = appt.AllDay
-        item.Body = appt.Body
-        item.ReminderSet = appt.Alert.HasValue
-        If appt.Alert.HasValue Then item.ReminderMinutesBeforeStart = appt.Alert.Value
-        item.Save()
-        If Runtime.InteropServices.Marshal.IsComObject(item) Then Runtime.InteropServices.Marshal.ReleaseComObject(item)
+        With mOutlookApp.CreateItem(1) ' olAppointmentItem
+            .Subject = appt.Subject
+            .Location = appt.Location
+            .Start = appt.StartDate
+            .End = appt.EndDate
+            .AllDayEvent = appt.AllDay
+            .Body = appt.Body
+            .ReminderSet = appt.Alert.HasValue
+            If appt.Alert.HasValue Then .ReminderMinutesBeforeStart = appt.Alert.Value
+            .Save()
+        End With
     End Sub
 
-    ''' <summary>
-    ''' Releases the calendar folder, the namespace and Outlook itself (those that are COM objects).
-    ''' </summary>
     Private Sub FreeComObject()
-        For Each obj As Object In New Object() {mCalendarFolders, mOutlookNamespace, mOutlookApp}
-            If obj IsNot Nothing AndAlso Runtime.InteropServices.Marshal.IsComObject(obj) Then Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+        For Each obj As Object In {mCalendarFolders, mOutlookNamespace, mOutlookApp}
+            If Runtime.InteropServices.Marshal.IsComObject(obj) Then Runtime.InteropServices.Marshal.ReleaseComObject(obj)
         Next
-        mCalendarFolders = Nothing
-        mOutlookNamespace = Nothing
-        mOutlookApp = Nothing
     End Sub
 End Class

@@ -49,62 +49,45 @@ Partial Public Class PhoneNumberChooseForm
     End Sub
 
     ''' <summary>The chosen numbers, separated by ;</summary>
-    Public ReadOnly Property SelectedNumbers() As String
-        Get
-            Return String.Join(";", Me.lvwSelect.Items.Cast(Of ListViewItem).Select(Function(i) CType(i.Tag, PairObject).Number))
-        End Get
-    End Property
+    Public Function SelectedNumbers() As String
+        Return String.Join(";", Me.lvwSelect.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+    End Function
 
-    ''' <summary>The numbers given through Numbers start chosen; the others are listed.</summary>
+    ''' <summary>The numbers given through Numbers start chosen.</summary>
     Protected Overrides Sub InitControls()
-        For Each strNumber As String In mstrNumbers.Split(";"c, ","c).Select(Function(s) s.Trim()).Where(Function(s) s <> "")
+        For Each strNumber As String In SendSMSForm.GetNumbers(mstrNumbers)
             AddRow(Me.lvwSelect, New PairObject(If(cContactManager.GetNameByNumber(strNumber), strNumber), strNumber))
         Next
         FillList()
     End Sub
 
-    ''' <summary>Lists each contact's numbers that are not chosen and match txt_Search by name or number.</summary>
+    ''' <summary>Lists the unchosen numbers matching txt_Search by name or number.</summary>
     Private Sub FillList()
         Dim strSearch As String = Me.txt_Search.Text.Trim().ToLower()
-        Dim colChosen As List(Of String) = Me.lvwSelect.Items.Cast(Of ListViewItem).Select(Function(i) CType(i.Tag, PairObject).Number).ToList()
+        Dim colChosen As String() = SelectedNumbers().Split(";"c)
         Me.lvwList.Items.Clear()
         For Each objContact As ContactDTO In cContactManager.Contacts
             Dim strName As String = ContactManager.GetName(objContact)
             For Each objProperty As PropertyDTO In objContact.PropertyList
-                If Not colChosen.Contains(objProperty.Value) AndAlso (strName.ToLower().Contains(strSearch) OrElse objProperty.Value.Contains(strSearch)) Then
-                    AddRow(Me.lvwList, New PairObject(strName, objProperty.Value))
-                End If
+                If Not colChosen.Contains(objProperty.Value) AndAlso (strName.ToLower().Contains(strSearch) OrElse objProperty.Value.Contains(strSearch)) Then AddRow(Me.lvwList, New PairObject(strName, objProperty.Value))
             Next
         Next
     End Sub
 
     Private Sub AddRow(ByVal lvw As ListView, ByVal objPair As PairObject)
-        Dim item As ListViewItem = lvw.Items.Add(objPair.Name)
-        item.SubItems.Add(objPair.Number)
-        item.Tag = objPair
+        lvw.Items.Add(New ListViewItem({objPair.Name, objPair.Number}) With {.Tag = objPair})
     End Sub
 
-    Private Sub txt_Search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_Search.TextChanged
+    Private Sub txt_Search_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txt_Search.TextChanged
         FillList()
     End Sub
 
-    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
-        For Each item As ListViewItem In Me.lvwList.SelectedItems.Cast(Of ListViewItem).ToList()
-            Me.lvwList.Items.Remove(item)
-            Me.lvwSelect.Items.Add(item)
-        Next
-    End Sub
-
-    Private Sub btn_remove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_remove.Click
-        For Each item As ListViewItem In Me.lvwSelect.SelectedItems.Cast(Of ListViewItem).ToList()
-            Me.lvwSelect.Items.Remove(item)
+    ''' <summary>Moves the selected rows to lvwSelect (btn_add) or back (btn_remove).</summary>
+    Private Sub btn_add_remove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_add.Click, btn_remove.Click
+        For Each item As ListViewItem In If(sender Is btn_add, Me.lvwList, Me.lvwSelect).SelectedItems.Cast(Of ListViewItem).ToList()
+            item.Remove()
+            If sender Is btn_add Then Me.lvwSelect.Items.Add(item)
         Next
         FillList()
     End Sub
-
-    Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
-        DialogResult = Windows.Forms.DialogResult.OK
-        Close()
-    End Sub
-
 End Class

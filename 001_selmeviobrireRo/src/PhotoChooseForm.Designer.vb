@@ -6,12 +6,9 @@ Partial Class PhotoChooseForm
     Friend WithEvents btn_down As selmevio.ndWin32.ndPictureButton
 
     Private Sub InitializeComponent()
-        Me.btn_upload = New selmevio.ndWin32.ndPictureButton With {.Name = "btn_upload", .Text = "Upload photos from the PC to the phone", .Dock = DockStyle.Top, .Height = 40}
-        Me.btn_down = New selmevio.ndWin32.ndPictureButton With {.Name = "btn_down", .Text = "Download photos from the phone to the PC", .Dock = DockStyle.Top, .Height = 40}
-        ' top-docked controls stack from the last one added
-        Me.Controls.Add(Me.btn_down)
-        Me.Controls.Add(Me.btn_upload)
-        Me.Name = "PhotoChooseForm"
+        Me.btn_upload = New ndWin32.ndPictureButton With {.Text = "Upload photos from the PC to the phone", .Dock = DockStyle.Top, .Height = 40}
+        Me.btn_down = New ndWin32.ndPictureButton With {.Text = "Download photos from the phone to the PC", .Dock = DockStyle.Top, .Height = 40}
+        Me.Controls.AddRange({Me.btn_down, Me.btn_upload})
         Me.Text = "Photos"
         Me.ClientSize = New Size(320, 80)
     End Sub

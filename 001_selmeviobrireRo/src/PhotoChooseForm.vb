@@ -22,7 +22,6 @@ Partial Public Class PhotoChooseForm : Inherits ndWin32.GuiBaseForm
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
-    ''' <summary>Readies the temp folder that the photo wizards use.</summary>
     Private Sub CheckFolder()
         IO.Directory.CreateDirectory(gstrTempFolder & "Camera\")
     End Sub

@@ -44,67 +44,66 @@ Partial Class PhotoDownForm
     Private WithEvents btnExit As selmevio.ndWin32.ndPictureButton
 
     Private Sub InitializeComponent()
-        Me.lblTitle = New System.Windows.Forms.Label With {.Name = "lblTitle", .Text = "Download photos from the phone to the PC", .Dock = DockStyle.Top}
-        Me.PictureBox1 = New System.Windows.Forms.PictureBox With {.Name = "PictureBox1", .Visible = False}
-        Me.NdPictureBox1 = New selmevio.ndWin32.ndPictureBox With {.Name = "NdPictureBox1", .Visible = False}
-        Me.btnExit = New selmevio.ndWin32.ndPictureButton With {.Name = "btnExit", .Text = "Cancel"}
-        Me.btnFinish = New selmevio.ndWin32.ndPictureButton With {.Name = "btnFinish", .Text = "Finish"}
-        Me.btnNext = New selmevio.ndWin32.ndPictureButton With {.Name = "btnNext", .Text = "Next >"}
-        Me.btnBefore = New selmevio.ndWin32.ndPictureButton With {.Name = "btnBefore", .Text = "< Back"}
-        Dim pnlButtons As New FlowLayoutPanel With {.Name = "pnlButtons", .Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
+        Me.lblTitle = New Label With {.Text = "Download photos from the phone to the PC", .Dock = DockStyle.Top}
+        Me.PictureBox1 = New PictureBox With {.Visible = False}
+        Me.NdPictureBox1 = New ndWin32.ndPictureBox With {.Visible = False}
+        Me.btnExit = New ndWin32.ndPictureButton With {.Text = "Cancel"}
+        Me.btnFinish = New ndWin32.ndPictureButton With {.Text = "Finish"}
+        Me.btnNext = New ndWin32.ndPictureButton With {.Text = "Next >"}
+        Me.btnBefore = New ndWin32.ndPictureButton With {.Text = "< Back"}
+        Dim pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
         pnlButtons.Controls.AddRange({Me.btnExit, Me.btnFinish, Me.btnNext, Me.btnBefore})
-        ' step 1: welcome (top-docked controls are listed bottom first)
-        Me.StepPanel1 = New System.Windows.Forms.Panel With {.Name = "StepPanel1"}
-        Me.Label2 = New System.Windows.Forms.Label With {.Name = "Label2", .Text = "Welcome to the photo download wizard.", .Dock = DockStyle.Top}
-        Me.Label3 = New System.Windows.Forms.Label With {.Name = "Label3", .Text = "It copies pictures from the phone to a folder of the PC. Click Next to go on.", .Dock = DockStyle.Top, .Height = 40}
+        ' step panels dock their controls at the top (loop below): listed bottom first
+        Me.StepPanel1 = New Panel
+        Me.Label2 = New Label With {.Text = "Welcome to the photo download wizard."}
+        Me.Label3 = New Label With {.Text = "It copies pictures from the phone to a folder of the PC. Click Next to go on.", .Height = 40}
         Me.StepPanel1.Controls.AddRange({Me.Label3, Me.Label2})
-        ' step 2: the phone's pictures
-        Me.StepPanel2 = New System.Windows.Forms.Panel With {.Name = "StepPanel2"}
-        Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel With {.Name = "FlowLayoutPanel1", .Dock = DockStyle.Fill, .AutoScroll = True}
-        Me.PanelPictureStatus = New System.Windows.Forms.Panel With {.Name = "PanelPictureStatus", .Dock = DockStyle.Bottom, .Height = 30}
-        Me.lblPictureStatus = New System.Windows.Forms.Label With {.Name = "lblPictureStatus", .Dock = DockStyle.Fill}
-        Me.btnSelectAll = New System.Windows.Forms.Button With {.Name = "btnSelectAll", .Text = "All", .Dock = DockStyle.Right}
-        Me.btnSelectNone = New System.Windows.Forms.Button With {.Name = "btnSelectNone", .Text = "None", .Dock = DockStyle.Right}
-        Me.btnReSelect = New System.Windows.Forms.Button With {.Name = "btnReSelect", .Text = "Invert", .Dock = DockStyle.Right}
+        Me.StepPanel2 = New Panel
+        Me.FlowLayoutPanel1 = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        Me.PanelPictureStatus = New Panel With {.Dock = DockStyle.Bottom, .Height = 30}
+        Me.lblPictureStatus = New Label With {.Dock = DockStyle.Fill}
+        Me.btnSelectAll = New Button With {.Text = "All", .Dock = DockStyle.Right}
+        Me.btnSelectNone = New Button With {.Text = "None", .Dock = DockStyle.Right}
+        Me.btnReSelect = New Button With {.Text = "Invert", .Dock = DockStyle.Right}
         Me.PanelPictureStatus.Controls.AddRange({Me.lblPictureStatus, Me.btnSelectAll, Me.btnSelectNone, Me.btnReSelect})
         Me.StepPanel2.Controls.AddRange({Me.FlowLayoutPanel1, Me.PanelPictureStatus})
-        ' step 3: where and how to save
-        Me.StepPanel3 = New System.Windows.Forms.Panel With {.Name = "StepPanel3"}
-        Me.Label1 = New System.Windows.Forms.Label With {.Name = "Label1", .Text = "Save the pictures in the folder:", .Dock = DockStyle.Top}
-        Me.txtPicSavePath = New System.Windows.Forms.TextBox With {.Name = "txtPicSavePath", .Dock = DockStyle.Top}
-        Me.btnBrowse = New System.Windows.Forms.Button With {.Name = "btnBrowse", .Text = "Browse...", .Dock = DockStyle.Top}
-        Me.chkUseOwnName = New System.Windows.Forms.CheckBox With {.Name = "chkUseOwnName", .Text = "Keep the phone's names", .Checked = True, .Dock = DockStyle.Top}
-        Me.Label4 = New System.Windows.Forms.Label With {.Name = "Label4", .Text = "Else the name, followed by a number:", .Dock = DockStyle.Top}
-        Me.txtPicName = New System.Windows.Forms.TextBox With {.Name = "txtPicName", .Text = "Photo", .Dock = DockStyle.Top}
-        Me.chkDelPic = New System.Windows.Forms.CheckBox With {.Name = "chkDelPic", .Text = "Delete them on the phone after copying", .Dock = DockStyle.Top, .AutoSize = True}
-        Me.chkOnlyDelete = New System.Windows.Forms.CheckBox With {.Name = "chkOnlyDelete", .Text = "Only delete them on the phone", .Dock = DockStyle.Top, .AutoSize = True}
+        Me.StepPanel3 = New Panel
+        Me.Label1 = New Label With {.Text = "Save the pictures in the folder:"}
+        Me.txtPicSavePath = New TextBox
+        Me.btnBrowse = New Button With {.Text = "Browse..."}
+        Me.chkUseOwnName = New CheckBox With {.Text = "Keep the phone's names", .Checked = True}
+        Me.Label4 = New Label With {.Text = "Else the name, followed by a number:"}
+        Me.txtPicName = New TextBox With {.Text = "Photo"}
+        Me.chkDelPic = New CheckBox With {.Text = "Delete them on the phone after copying", .AutoSize = True}
+        Me.chkOnlyDelete = New CheckBox With {.Text = "Only delete them on the phone", .AutoSize = True}
         Me.StepPanel3.Controls.AddRange({Me.chkOnlyDelete, Me.chkDelPic, Me.txtPicName, Me.Label4, Me.chkUseOwnName, Me.btnBrowse, Me.txtPicSavePath, Me.Label1})
-        ' step 4: the copy
-        Me.StepPanel4 = New System.Windows.Forms.Panel With {.Name = "StepPanel4"}
-        Me.lblTotalProgress = New System.Windows.Forms.Label With {.Name = "lblTotalProgress", .Text = "All pictures:", .Dock = DockStyle.Top}
-        Me.pgbTotal = New System.Windows.Forms.ProgressBar With {.Name = "pgbTotal", .Dock = DockStyle.Top}
-        Me.lblSingleProgress = New System.Windows.Forms.Label With {.Name = "lblSingleProgress", .Text = "This picture:", .Dock = DockStyle.Top}
-        Me.pgbSingle = New System.Windows.Forms.ProgressBar With {.Name = "pgbSingle", .Dock = DockStyle.Top}
-        Me.Label5 = New System.Windows.Forms.Label With {.Name = "Label5", .Text = "Name on the phone:", .Dock = DockStyle.Top}
-        Me.txtPicName2 = New System.Windows.Forms.TextBox With {.Name = "txtPicName2", .ReadOnly = True, .Dock = DockStyle.Top}
-        Me.Label6 = New System.Windows.Forms.Label With {.Name = "Label6", .Text = "Saved as:", .Dock = DockStyle.Top}
-        Me.txtPicSavePath2 = New System.Windows.Forms.TextBox With {.Name = "txtPicSavePath2", .ReadOnly = True, .Dock = DockStyle.Top}
-        Me.picView = New System.Windows.Forms.PictureBox With {.Name = "picView", .Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
+        Me.StepPanel4 = New Panel
+        Me.lblTotalProgress = New Label With {.Text = "All pictures:"}
+        Me.pgbTotal = New ProgressBar
+        Me.lblSingleProgress = New Label With {.Text = "This picture:"}
+        Me.pgbSingle = New ProgressBar
+        Me.Label5 = New Label With {.Text = "Name on the phone:"}
+        Me.txtPicName2 = New TextBox With {.ReadOnly = True}
+        Me.Label6 = New Label With {.Text = "Saved as:"}
+        Me.txtPicSavePath2 = New TextBox With {.ReadOnly = True}
+        Me.picView = New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
         Me.StepPanel4.Controls.AddRange({Me.picView, Me.txtPicSavePath2, Me.Label6, Me.txtPicName2, Me.Label5, Me.pgbSingle, Me.lblSingleProgress, Me.pgbTotal, Me.lblTotalProgress})
-        ' step 5: the result
-        Me.StepPanel5 = New System.Windows.Forms.Panel With {.Name = "StepPanel5"}
-        Me.Label9 = New System.Windows.Forms.Label With {.Name = "Label9", .Text = "The download is done.", .Dock = DockStyle.Top}
-        Me.lblResult = New System.Windows.Forms.Label With {.Name = "lblResult", .Dock = DockStyle.Top, .Height = 40}
-        Me.Label11 = New System.Windows.Forms.Label With {.Name = "Label11", .Text = "Click Finish to close the wizard.", .Dock = DockStyle.Top}
+        Me.StepPanel5 = New Panel
+        Me.Label9 = New Label With {.Text = "The download is done."}
+        Me.lblResult = New Label With {.Height = 40}
+        Me.Label11 = New Label With {.Text = "Click Finish to close the wizard."}
         Me.StepPanel5.Controls.AddRange({Me.Label11, Me.lblResult, Me.Label9})
         Me.Controls.AddRange({Me.StepPanel1, Me.StepPanel2, Me.StepPanel3, Me.StepPanel4, Me.StepPanel5, Me.lblTitle, pnlButtons, Me.PictureBox1, Me.NdPictureBox1})
         AddHandler Me.btnBefore.Click, AddressOf Me.btnBefore_Click
         AddHandler Me.btnNext.Click, AddressOf Me.btnNext_Click
         AddHandler Me.btnExit.Click, AddressOf Me.btnExit_Click
+        sdPicture.JoinButtons(Me.FlowLayoutPanel1, Me.btnBrowse, Me.txtPicSavePath, Me.btnSelectAll, Me.btnSelectNone, Me.btnReSelect)
         For Each pnl As Panel In {Me.StepPanel1, Me.StepPanel2, Me.StepPanel3, Me.StepPanel4, Me.StepPanel5}
             mcolStepFrames.Add(pnl)
+            For Each c As Control In pnl.Controls
+                If c.Dock = DockStyle.None Then c.Dock = DockStyle.Top
+            Next
         Next
-        Me.Name = "PhotoDownForm"
         Me.Text = "Download photos"
         Me.ClientSize = New Size(600, 450)
         ShowStep(0)

@@ -108,47 +108,55 @@ Partial Public Class SMSForm
         LoadLabel()
     End Sub
 
-    ''' <summary>Reads the phone's messages, shows each box with its count and lists the selected box, filtered by txtSearch.</summary>
+    ''' <summary>Shows each box with its count and lists the selected box, filtered by txtSearch.</summary>
     Private Sub LoadList()
-        Me.smsDataManager.Load(MyPhone.ReadRecords("sms.txt"))
+        LoadSMS()
         For Each node As TreeNode In Me.tvwTree.Nodes
             node.Text = node.Name & " (" & Me.smsDataManager.GetBox(node.Name).Count & ")"
         Next
-        Me.lvwList.BeginUpdate()
         Me.lvwList.Items.Clear()
         If Me.tvwTree.SelectedNode IsNot Nothing Then
             For Each sms As SMSData In Me.smsDataManager.Search(Me.tvwTree.SelectedNode.Name, Me.txtSearch.Text, Me.cContactManager)
-                Dim item As New ListViewItem(New String() {If(Me.cContactManager.GetNameByNumber(sms.Contact), sms.Contact), sms.Time.ToString("yyyy-MM-dd HH:mm"), sms.Content.Replace(vbCrLf, " ")})
-                item.Tag = sms
-                Me.lvwList.Items.Add(item)
+                Me.lvwList.Items.Add(New ListViewItem({ContactName(sms), sms.Time.ToString("yyyy-MM-dd HH:mm"), sms.Content.Replace(vbCrLf, " ")}) With {.Tag = sms})
             Next
         End If
-        Me.lvwList.EndUpdate()
         SetCountLabel()
+    End Sub
+
+    Private Function ContactName(ByVal sms As SMSData) As String
+        Return If(Me.cContactManager.GetNameByNumber(sms.Contact), sms.Contact)
+    End Function
+
+    ''' <summary>The first selected message, or Nothing.</summary>
+    Private Function Selected() As SMSData
+        Return Me.lvwList.SelectedItems.Cast(Of ListViewItem).Select(Function(i) i.Tag).FirstOrDefault()
+    End Function
+
+    Private Function LoadSMS() As SMSDataManager
+        Me.smsDataManager.Load(MyPhone.ReadRecords("sms.txt"))
+        Return Me.smsDataManager
+    End Function
+
+    Private Sub SaveSMS()
+        MyPhone.WriteRecords("sms.txt", Me.smsDataManager.ToRecords())
+        RefreshSMS()
     End Sub
 
     ''' <summary>Shows the selected message; an unread one is marked read when TimerFlags ticks.</summary>
     Private Sub LoadLabel()
         Me.TimerFlags.Stop()
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            Me.lbContact.Text = ""
-            Me.lbTime.Text = ""
-            Me.lbContent.Text = ""
-            Return
-        End If
-        Dim sms As SMSData = Me.lvwList.SelectedItems(0).Tag
-        Me.lbContact.Text = If(Me.cContactManager.GetNameByNumber(sms.Contact), sms.Contact)
-        Me.lbTime.Text = sms.Time.ToString("yyyy-MM-dd HH:mm:ss")
-        Me.lbContent.Text = sms.Content
-        If sms.Flags = FLAG_UNREAD Then Me.TimerFlags.Start()
+        Dim sms As SMSData = Selected()
+        Me.lbContact.Text = If(sms Is Nothing, "", ContactName(sms))
+        Me.lbTime.Text = If(sms Is Nothing, "", sms.Time.ToString("yyyy-MM-dd HH:mm:ss"))
+        Me.lbContent.Text = If(sms Is Nothing, "", sms.Content)
+        If sms IsNot Nothing AndAlso sms.Flags = FLAG_UNREAD Then Me.TimerFlags.Start()
     End Sub
 
     Private Sub TimerFlags_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerFlags.Tick
         Me.TimerFlags.Stop()
-        If Me.lvwList.SelectedItems.Count = 0 Then Return
-        Dim sms As SMSData = Me.lvwList.SelectedItems(0).Tag
-        Me.smsDataManager.Load(MyPhone.ReadRecords("sms.txt"))
-        Me.smsDataManager.SetFlags(sms.SMSID, FLAG_READ)
+        Dim sms As SMSData = Selected()
+        If sms Is Nothing Then Return
+        LoadSMS().SetFlags(sms.SMSID, FLAG_READ)
         MyPhone.WriteRecords("sms.txt", Me.smsDataManager.ToRecords())
         sms.Flags = FLAG_READ
     End Sub
@@ -158,57 +166,33 @@ Partial Public Class SMSForm
     End Sub
 
     Private Sub DelSMS()
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Select the messages to delete.")
-            Return
-        End If
-        If MsgBox("Delete the " & Me.lvwList.SelectedItems.Count & " selected messages from the phone?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
-        Dim ids As New List(Of Integer)
-        For Each item As ListViewItem In Me.lvwList.SelectedItems
-            ids.Add(CType(item.Tag, SMSData).SMSID)
-        Next
-        Me.smsDataManager.Load(MyPhone.ReadRecords("sms.txt"))
-        Me.smsDataManager.Delete(ids)
-        MyPhone.WriteRecords("sms.txt", Me.smsDataManager.ToRecords())
-        RefreshSMS()
+        If Selected() Is Nothing OrElse MsgBox("Delete the selected messages from the phone?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Return
+        LoadSMS().Delete(Me.lvwList.SelectedItems.Cast(Of ListViewItem).Select(Function(i) CType(i.Tag, SMSData).SMSID).ToList())
+        SaveSMS()
     End Sub
 
     Private Sub btnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup.Click
         Dim dlg As New SaveFileDialog
-        dlg.Filter = "Message backup (*.txt)|*.txt"
         If dlg.ShowDialog() <> DialogResult.OK Then Return
-        Me.smsDataManager.Load(MyPhone.ReadRecords("sms.txt"))
-        Dim count As Integer = Me.smsDataManager.Messages.Count
-        Me.lblProgressPrompt.Text = "Saving " & count & " messages..."
-        Me.progressBar.Maximum = count
-        Me.progressBar.Value = 0
+        Me.lblProgressPrompt.Text = "Saving messages..."
         Me.plProgress.Visible = True
         Me.plProgress.Refresh()
-        Me.smsDataManager.Backup(dlg.FileName)
-        Me.progressBar.Value = count
+        LoadSMS().Backup(dlg.FileName)
         Me.plProgress.Visible = False
-        MsgBox(count & " messages saved to " & dlg.FileName)
     End Sub
 
     ''' <summary>Puts the backup's messages that the phone lacks back on it.</summary>
     Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
         Dim dlg As New OpenFileDialog
-        dlg.Filter = "Message backup (*.txt)|*.txt"
         If dlg.ShowDialog() <> DialogResult.OK Then Return
-        Me.smsDataManager.Load(MyPhone.ReadRecords("sms.txt"))
-        Dim count As Integer = Me.smsDataManager.Restore(dlg.FileName)
-        MyPhone.WriteRecords("sms.txt", Me.smsDataManager.ToRecords())
-        RefreshSMS()
-        MsgBox(count & " messages restored to the phone.")
+        LoadSMS().Restore(dlg.FileName)
+        SaveSMS()
     End Sub
 
     ''' <summary>Opens SendSMSForm to the message's number, with the conversation with that number in its history.</summary>
     Private Sub AddSms2SendSMSForm()
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Select a message to reply to.")
-            Return
-        End If
-        Dim sms As SMSData = Me.lvwList.SelectedItems(0).Tag
+        Dim sms As SMSData = Selected()
+        If sms Is Nothing Then Return
         Dim frm As New SendSMSForm(Me.cContactManager)
         frm.Show()
         frm.txt_To.Text = sms.Contact
@@ -219,13 +203,11 @@ Partial Public Class SMSForm
 
     ''' <summary>Opens SendSMSForm with the message's text to forward and no recipient.</summary>
     Private Sub SendToSMS()
-        If Me.lvwList.SelectedItems.Count = 0 Then
-            MsgBox("Select a message to send on.")
-            Return
-        End If
+        Dim sms As SMSData = Selected()
+        If sms Is Nothing Then Return
         Dim frm As New SendSMSForm(Me.cContactManager)
         frm.Show()
-        frm.txt_SMS.Text = CType(Me.lvwList.SelectedItems(0).Tag, SMSData).Content
+        frm.txt_SMS.Text = sms.Content
     End Sub
 
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged

@@ -12,57 +12,22 @@
     Friend WithEvents Panel As System.Windows.Forms.Panel
     Private WithEvents btnSave2Folder As selmevio.ndWin32.ndPictureButton
     Private Sub InitializeComponent()
-        Me.checkBoxControl = New System.Windows.Forms.CheckBox
-        Me.pnl_bgr_left = New selmevio.ndWin32.ndPanel
-        Me.picScreen = New PictureBox
-        Me.btnExit = New selmevio.ndWin32.ndPictureButton
-        Me.btnCopy = New selmevio.ndWin32.ndPictureButton
-        Me.btnSave = New selmevio.ndWin32.ndPictureButton
-        Me.btnRefresh = New selmevio.ndWin32.ndPictureButton
-        Me.FlowLayoutPanel = New System.Windows.Forms.FlowLayoutPanel
-        Me.Panel = New System.Windows.Forms.Panel
-        Me.btnSave2Folder = New selmevio.ndWin32.ndPictureButton
-        '
-        'the buttons and the control switch, top down on the left
-        '
-        Me.btnRefresh.Name = "btnRefresh"
-        Me.btnRefresh.Text = "Refresh"
-        Me.btnCopy.Name = "btnCopy"
-        Me.btnCopy.Text = "Copy"
-        Me.btnSave.Name = "btnSave"
-        Me.btnSave.Text = "Save..."
-        Me.btnSave2Folder.Name = "btnSave2Folder"
-        Me.btnSave2Folder.Text = "Save to folder"
-        Me.btnSave2Folder.AutoSize = True
-        Me.btnExit.Name = "btnExit"
-        Me.btnExit.Text = "Exit"
-        Me.checkBoxControl.Name = "checkBoxControl"
-        Me.checkBoxControl.Text = "Control"
+        Me.checkBoxControl = New CheckBox With {.Text = "Control"}
+        Me.btnRefresh = New ndWin32.ndPictureButton With {.Text = "Refresh"}
+        Me.btnCopy = New ndWin32.ndPictureButton With {.Text = "Copy"}
+        Me.btnSave = New ndWin32.ndPictureButton With {.Text = "Save..."}
+        Me.btnSave2Folder = New ndWin32.ndPictureButton With {.Text = "Save to folder", .AutoSize = True}
+        Me.btnExit = New ndWin32.ndPictureButton With {.Text = "Exit"}
         AddHandler Me.btnExit.Click, AddressOf Me.btnExit_Click
-        Me.FlowLayoutPanel.Name = "FlowLayoutPanel"
-        Me.FlowLayoutPanel.Dock = DockStyle.Fill
-        Me.FlowLayoutPanel.FlowDirection = FlowDirection.TopDown
+        Me.FlowLayoutPanel = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown}
         Me.FlowLayoutPanel.Controls.AddRange(New Control() {Me.btnRefresh, Me.btnCopy, Me.btnSave, Me.btnSave2Folder, Me.checkBoxControl, Me.btnExit})
-        Me.pnl_bgr_left.Name = "pnl_bgr_left"
-        Me.pnl_bgr_left.Dock = DockStyle.Left
-        Me.pnl_bgr_left.Width = 110
+        Me.pnl_bgr_left = New ndWin32.ndPanel With {.Dock = DockStyle.Left, .Width = 110}
         Me.pnl_bgr_left.Controls.Add(Me.FlowLayoutPanel)
-        '
-        'the phone's screen, stretched over the rest
-        '
-        Me.picScreen.Name = "picScreen"
-        Me.picScreen.Dock = DockStyle.Fill
-        Me.picScreen.SizeMode = PictureBoxSizeMode.StretchImage
-        Me.Panel.Name = "Panel"
-        Me.Panel.Dock = DockStyle.Fill
+        Me.picScreen = New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.StretchImage}
+        Me.Panel = New Panel With {.Dock = DockStyle.Fill}
         Me.Panel.Controls.Add(Me.picScreen)
-        '
-        'ScreenControl
-        '
-        Me.Controls.Add(Me.Panel)
-        Me.Controls.Add(Me.pnl_bgr_left)
+        Me.Controls.AddRange(New Control() {Me.Panel, Me.pnl_bgr_left})
         Me.KeyPreview = True
-        Me.Name = "ScreenControl"
         Me.Text = "Screen"
         Me.ClientSize = New Size(450, 520)
     End Sub

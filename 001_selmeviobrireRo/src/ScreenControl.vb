@@ -61,19 +61,14 @@ Partial Public Class ScreenControl
     Dim ControlIsDown As Boolean = False
 
 
-    ''' <summary>The phone's screen shows when the form opens.</summary>
     Protected Overrides Sub InitControls()
         SetPic()
     End Sub
 
-    ''' <summary>
-    ''' Gets the phone's screen into stDeskImageFile and shows it; the image is read through memory,
-    ''' so the file stays free to be written again.
-    ''' </summary>
+    ''' <summary>The phone's screen into stDeskImageFile and picScreen, read through memory so the file stays unlocked.</summary>
     Private Sub SetPic()
-        If Me.picScreen.Image IsNot Nothing Then Me.picScreen.Image.Dispose()
-        Me.picScreen.Image = Nothing
-        If MyPhone.GetScreenImage(stDeskImageFile) Then Me.picScreen.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(stDeskImageFile)))
+        myPhone_Disconnect(Nothing, Nothing)
+        If MyPhone.GetScreenImage(stDeskImageFile) Then picScreen.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(stDeskImageFile)))
     End Sub
 
     Private Sub myPhone_Connect(ByVal sender As Object, ByVal e As EventArgs)
@@ -81,67 +76,51 @@ Partial Public Class ScreenControl
     End Sub
 
     Private Sub myPhone_Disconnect(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.picScreen.Image IsNot Nothing Then Me.picScreen.Image.Dispose()
-        Me.picScreen.Image = Nothing
+        picScreen.Image = Nothing
     End Sub
 
-    ''' <summary>True when a screen image is shown; otherwise says so.</summary>
-    Private Function HasPic() As Boolean
-        If Me.picScreen.Image Is Nothing Then MsgBox("There is no screen image.")
-        Return Me.picScreen.Image IsNot Nothing
-    End Function
-
-    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
-        If HasPic() Then Clipboard.SetImage(Me.picScreen.Image)
+    Private Sub btnCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCopy.Click
+        If picScreen.Image IsNot Nothing Then Clipboard.SetImage(picScreen.Image)
     End Sub
 
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        If Not HasPic() Then Return
-        Using dlg As New SaveFileDialog With {.Filter = "Bitmap (*.bmp)|*.bmp", .FileName = "Screen.bmp"}
-            If dlg.ShowDialog() = DialogResult.OK Then File.Copy(stDeskImageFile, dlg.FileName, True)
-        End Using
+    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
+        Dim dlg As New SaveFileDialog With {.Filter = "Bitmap|*.bmp"}
+        If picScreen.Image IsNot Nothing AndAlso dlg.ShowDialog() = DialogResult.OK Then File.Copy(stDeskImageFile, dlg.FileName, True)
     End Sub
 
     ''' <summary>Saves the screen into stDeskImageFolder under a name not used there yet.</summary>
-    Private Sub btnSave2Folder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave2Folder.Click
-        If Not HasPic() Then Return
+    Private Sub btnSave2Folder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave2Folder.Click
+        If picScreen.Image Is Nothing Then Return
         Directory.CreateDirectory(stDeskImageFolder)
         Dim i As Integer = 1
         While File.Exists(stDeskImageFolder & "Screen" & i & ".bmp")
             i += 1
         End While
         File.Copy(stDeskImageFile, stDeskImageFolder & "Screen" & i & ".bmp")
-        MsgBox("Saved as " & stDeskImageFolder & "Screen" & i & ".bmp")
     End Sub
 
-    ''' <summary>A mouse event to the phone: the point on picScreen scaled to the phone's screen.</summary>
+    ''' <summary>A mouse event to the phone, the point on picScreen scaled to the phone's screen.</summary>
     Private Sub SendMouse(ByVal flags As Integer, ByVal e As MouseEventArgs)
-        MyPhone.MouseEvent(flags, e.X * Me.picScreen.Image.Width \ Me.picScreen.ClientSize.Width, e.Y * Me.picScreen.Image.Height \ Me.picScreen.ClientSize.Height)
+        If picScreen.Image IsNot Nothing Then MyPhone.MouseEvent(flags, e.X * picScreen.Image.Width \ picScreen.ClientSize.Width, e.Y * picScreen.Image.Height \ picScreen.ClientSize.Height)
     End Sub
 
-    Private Sub picScreen_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picScreen.MouseDown
-        If Not Me.checkBoxControl.Checked OrElse Me.picScreen.Image Is Nothing Then Return
-        bMouseDown = True
-        SendMouse(MOUSEEVENTF_LEFTDOWN, e)
+    Private Sub picScreen_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picScreen.MouseDown
+        bMouseDown = checkBoxControl.Checked
+        If bMouseDown Then SendMouse(MOUSEEVENTF_LEFTDOWN, e)
     End Sub
 
-    ''' <summary>Moves go to the phone while the button is down (a drag on its screen).</summary>
-    Private Sub picScreen_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picScreen.MouseMove
-        If bMouseDown AndAlso Me.picScreen.Image IsNot Nothing Then SendMouse(MOUSEEVENTF_MOVE, e)
+    Private Sub picScreen_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picScreen.MouseMove
+        If bMouseDown Then SendMouse(MOUSEEVENTF_MOVE, e)
     End Sub
 
-    Private Sub picScreen_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picScreen.MouseUp
-        If Not bMouseDown Then Return
+    Private Sub picScreen_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picScreen.MouseUp
+        If bMouseDown Then SendMouse(MOUSEEVENTF_LEFTUP, e)
         bMouseDown = False
-        If Me.picScreen.Image IsNot Nothing Then SendMouse(MOUSEEVENTF_LEFTUP, e)
     End Sub
 
-    ''' <summary>
-    ''' A key released on the PC is pressed and released on the phone. Ctrl held with it goes down on
-    ''' the phone first and stays down there until Ctrl is released here.
-    ''' </summary>
-    Private Sub ScreenControl_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
-        If Not Me.checkBoxControl.Checked Then Return
+    ''' <summary>A key released here is pressed and released on the phone; Ctrl held with it goes down there until released here.</summary>
+    Private Sub ScreenControl_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyUp
+        If Not checkBoxControl.Checked Then Return
         If e.KeyCode = Keys.ControlKey Then
             If ControlIsDown Then MyPhone.KeyEvent(Keys.ControlKey, KEYEVENTF_KEYUP)
             ControlIsDown = False
@@ -151,14 +130,14 @@ Partial Public Class ScreenControl
             MyPhone.KeyEvent(Keys.ControlKey, 0)
             ControlIsDown = True
         End If
-        Dim flags As Integer = If((e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Down) OrElse e.KeyCode = Keys.Insert OrElse e.KeyCode = Keys.Delete, KEYEVENTF_EXTENDEDKEY, 0)
+        Dim flags As Integer = If(e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Down OrElse e.KeyCode = Keys.Insert OrElse e.KeyCode = Keys.Delete, KEYEVENTF_EXTENDEDKEY, 0)
         MyPhone.KeyEvent(e.KeyCode, flags)
         MyPhone.KeyEvent(e.KeyCode, flags Or KEYEVENTF_KEYUP)
     End Sub
 
     Private Sub ScreenControl_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        RemoveHandler MyPhone.Connect, AddressOf Me.myPhone_Connect
-        RemoveHandler MyPhone.Disconnect, AddressOf Me.myPhone_Disconnect
+        RemoveHandler MyPhone.Connect, AddressOf myPhone_Connect
+        RemoveHandler MyPhone.Disconnect, AddressOf myPhone_Disconnect
         File.Delete(stDeskImageFile)
     End Sub
 

@@ -67,46 +67,35 @@ Partial Public Class SendSMSForm : Inherits GuiBaseForm
 
     Private mobjCurrentSendingContacts As List(Of SMSData)
 
-    ''' <summary>
-    ''' Adds a message to the history: a sent one (blnSent) to the number, or one from it.
-    ''' </summary>
+    ''' <summary>Adds to txt_History a message sent to (blnSent) or received from the number.</summary>
     Public Sub AddSMSContent(ByVal StrTelephoneNum As String, ByVal SendTime As DateTime, ByVal strContent As String, ByVal blnSent As Boolean)
         Dim strName As String = cContactManager.GetNameByNumber(StrTelephoneNum)
-        If strName Is Nothing Then strName = StrTelephoneNum Else strName = strName & " (" & StrTelephoneNum & ")"
+        strName = If(strName Is Nothing, StrTelephoneNum, strName & " (" & StrTelephoneNum & ")")
         Me.txt_History.AppendText(If(blnSent, "To ", "From ") & strName & "  " & SendTime.ToString("yyyy-MM-dd HH:mm:ss") & vbCrLf & strContent & vbCrLf & vbCrLf)
     End Sub
 
-    ''' <summary>The numbers in txt_To, separated by ; or ,</summary>
-    Private Function GetNumbers() As String()
-        Return Me.txt_To.Text.Split(";"c, ","c).Select(Function(s) s.Trim()).Where(Function(s) s <> "").ToArray()
+    ''' <summary>The numbers in a text, separated by ; or ,</summary>
+    Friend Shared Function GetNumbers(ByVal strText As String) As String()
+        Return strText.Split(";"c, ","c).Select(Function(s) s.Trim()).Where(Function(s) s <> "").ToArray()
     End Function
 
-    Private Sub txt_SMS_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.lbl_Info.Text = Me.txt_SMS.Text.Length & " characters, " & GetNumbers().Length & " recipient(s)"
+    Private Sub txt_SMS_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Me.lbl_Info.Text = Me.txt_SMS.Text.Length & " characters, " & GetNumbers(Me.txt_To.Text).Length & " recipient(s)"
     End Sub
 
-    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
-        Dim frm As New PhoneNumberChooseForm(cContactManager)
-        frm.Numbers = Me.txt_To.Text
-        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then Me.txt_To.Text = frm.SelectedNumbers
-        frm.Dispose()
+    Private Sub btn_add_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_add.Click
+        Dim frm As New PhoneNumberChooseForm(cContactManager) With {.Numbers = Me.txt_To.Text}
+        If frm.ShowDialog() = DialogResult.OK Then Me.txt_To.Text = frm.SelectedNumbers()
     End Sub
 
-    Private Sub btn_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_send.Click
-        If GetNumbers().Length = 0 Then
-            MsgBox("Please enter a recipient.")
-            Exit Sub
-        End If
-        If Me.txt_SMS.Text = "" Then
-            MsgBox("Please enter the message.")
-            Exit Sub
-        End If
+    Private Sub btn_send_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_send.Click
+        Dim colNumbers = GetNumbers(Me.txt_To.Text)
+        If colNumbers.Length = 0 OrElse Me.txt_SMS.Text = "" Then MsgBox("Enter the recipients and the message.") : Exit Sub
         mobjCurrentSendingContacts = New List(Of SMSData)
-        For Each strNumber As String In GetNumbers()
-            Dim objSMS As New SMSData With {.Contact = strNumber, .Content = Me.txt_SMS.Text, .Time = DateTime.Now, .Box = SMSData.SentBox}
-            MyPhone.SendSMS(objSMS.Contact, objSMS.Content)
-            mobjCurrentSendingContacts.Add(objSMS)
-            AddSMSContent(objSMS.Contact, objSMS.Time, objSMS.Content, True)
+        For Each strNumber As String In colNumbers
+            MyPhone.SendSMS(strNumber, Me.txt_SMS.Text)
+            mobjCurrentSendingContacts.Add(New SMSData With {.Contact = strNumber, .Content = Me.txt_SMS.Text, .Time = Now, .Box = SMSData.SentBox})
+            AddSMSContent(strNumber, Now, Me.txt_SMS.Text, True)
         Next
         mblnIsSendSMS = True
         Me.txt_SMS.Text = ""

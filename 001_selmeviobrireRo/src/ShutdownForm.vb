@@ -59,14 +59,11 @@ Partial Public Class ShutdownForm
         Me.Close()
     End Sub
 
-    Private Sub btn_shutdown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_shutdown.Click
+    ''' <summary>Shows the clicked button's confirmation panel.</summary>
+    Private Sub btn_Choice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_shutdown.Click, btn_reboot.Click
         Me.pnl_Func1.Visible = False
-        Me.pnl_Shutdown.Visible = True
-    End Sub
-
-    Private Sub btn_reboot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_reboot.Click
-        Me.pnl_Func1.Visible = False
-        Me.pnl_Reboot.Visible = True
+        Me.pnl_Shutdown.Visible = sender Is btn_shutdown
+        Me.pnl_Reboot.Visible = sender Is btn_reboot
     End Sub
 
     Private Sub btn_shutdown_Confirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_shutdown_Confirm.Click
@@ -75,18 +72,13 @@ Partial Public Class ShutdownForm
     End Sub
 
     Private Sub myPhone_Connect(ByVal sender As Object, ByVal e As EventArgs)
-        SetButtonsEnabled(True)
+        For Each b As Control In {btn_shutdown, btn_reboot, btn_shutdown_Confirm, btn_reboot_Confirm}
+            b.Enabled = MyPhone.IsConnected
+        Next
     End Sub
 
     Private Sub myPhone_Disconnect(ByVal sender As Object, ByVal e As EventArgs)
-        SetButtonsEnabled(False)
-    End Sub
-
-    Private Sub SetButtonsEnabled(ByVal enabled As Boolean)
-        Me.btn_shutdown.Enabled = enabled
-        Me.btn_reboot.Enabled = enabled
-        Me.btn_shutdown_Confirm.Enabled = enabled
-        Me.btn_reboot_Confirm.Enabled = enabled
+        myPhone_Connect(sender, e)
     End Sub
 
     Private Sub ShutdownForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing

@@ -2,167 +2,104 @@ Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
 
+''' <summary>The phone's appointments; calendar.txt records: id, title, location, start, end, all day,
+''' repeat, repeat end, alert, second alert, note.</summary>
 Public Class WMCalendarManager
-
-    ''' <summary>
-    ''' The phone's calendar file: one appointment a line; id, title, location, start, end, all day
-    ''' (1 or 0), repeat, repeat end, alert, second alert, note (times yyyy-MM-dd HH:mm:ss, alerts in
-    ''' minutes before the start, empty for none or never).
-    ''' </summary>
-    Private Const CalendarFile As String = "calendar.txt"
     Private Const TimeFormat As String = "yyyy-MM-dd HH:mm:ss"
+    Private Const VTime As String = "yyyyMMdd\THHmmss"
 
-    ''' <summary>
-    ''' vCalendar repeat rules (first word of RRULE) by WMAppointment.Repeat.
-    ''' </summary>
     Private Shared ReadOnly VRules As New Dictionary(Of String, String) From {
         {"Daily", "D1"}, {"Weekly", "W1"}, {"Biweekly", "W2"}, {"Monthly", "MD1"}, {"Yearly", "YM1"}}
 
     Public ReadOnly Appointments As New List(Of WMAppointment)
 
-    ''' <summary>
-    ''' Reads the appointments from the phone.
-    ''' </summary>
     Public Sub Load()
-        Me.Appointments.Clear()
-        For Each r As String() In MyPhone.ReadRecords(CalendarFile)
-            Dim f As Func(Of Integer, String) = Function(i) If(i < r.Length, r(i), "")
-            Me.Appointments.Add(New WMAppointment With {.ID = CInt(f(0)), .Subject = f(1), .Location = f(2),
-                .StartDate = ToDate(f(3)).Value, .EndDate = ToDate(f(4)).Value, .AllDay = f(5) = "1",
-                .Repeat = If(f(6) = "", "None", f(6)), .RepeatEnd = ToDate(f(7)),
-                .Alert = ToMinutes(f(8)), .Alert2 = ToMinutes(f(9)), .Body = f(10)})
+        Appointments.Clear()
+        For Each r As String() In MyPhone.ReadRecords("calendar.txt")
+            Appointments.Add(New WMAppointment With {.ID = r(0), .Subject = r(1), .Location = r(2),
+                .StartDate = ToDate(r(3)), .EndDate = ToDate(r(4)), .AllDay = r(5) = "1", .Repeat = r(6),
+                .RepeatEnd = ToDate(r(7)), .Alert = ToMinutes(r(8)), .Alert2 = ToMinutes(r(9)), .Body = r(10)})
         Next
     End Sub
 
-    ''' <summary>
-    ''' Gives the appointment the next id and writes it to the phone.
-    ''' </summary>
     Public Sub Add(ByVal appt As WMAppointment)
-        appt.ID = If(Me.Appointments.Count = 0, 0, Me.Appointments.Max(Function(a) a.ID)) + 1
-        Me.Appointments.Add(appt)
+        appt.ID = Appointments.Select(Function(a) a.ID).DefaultIfEmpty().Max() + 1
+        Appointments.Add(appt)
         Save()
     End Sub
 
-    ''' <summary>
-    ''' Replaces the appointment of the same id.
-    ''' </summary>
     Public Sub Update(ByVal appt As WMAppointment)
-        Me.Appointments(Me.Appointments.FindIndex(Function(a) a.ID = appt.ID)) = appt
+        Appointments(Appointments.FindIndex(Function(a) a.ID = appt.ID)) = appt
         Save()
     End Sub
 
     Public Sub Delete(ByVal appt As WMAppointment)
-        Me.Appointments.RemoveAll(Function(a) a.ID = appt.ID)
+        Appointments.Remove(appt)
         Save()
     End Sub
 
     Private Sub Save()
-        MyPhone.WriteRecords(CalendarFile, Me.Appointments.Select(Function(a) New String() {
-            CStr(a.ID), a.Subject, a.Location, a.StartDate.ToString(TimeFormat, CultureInfo.InvariantCulture),
-            a.EndDate.ToString(TimeFormat, CultureInfo.InvariantCulture), If(a.AllDay, "1", "0"), a.Repeat,
-            If(a.RepeatEnd.HasValue, a.RepeatEnd.Value.ToString(TimeFormat, CultureInfo.InvariantCulture), ""),
-            a.Alert.ToString(), a.Alert2.ToString(), a.Body}))
+        MyPhone.WriteRecords("calendar.txt", Appointments.Select(Function(a) New String() {
+            a.ID, a.Subject, a.Location, Fmt(a.StartDate), Fmt(a.EndDate), If(a.AllDay, "1", "0"),
+            a.Repeat, Fmt(a.RepeatEnd), a.Alert.ToString(), a.Alert2.ToString(), a.Body}))
     End Sub
 
-    Private Shared Function ToDate(ByVal s As String) As Nullable(Of DateTime)
-        If s = "" Then Return Nothing
-        Return DateTime.ParseExact(s, TimeFormat, CultureInfo.InvariantCulture)
+    Private Shared Function Fmt(ByVal d As DateTime?, Optional ByVal format As String = TimeFormat) As String
+        Return If(d.HasValue, d.Value.ToString(format, CultureInfo.InvariantCulture), "")
     End Function
 
-    Private Shared Function ToMinutes(ByVal s As String) As Nullable(Of Integer)
-        If s = "" Then Return Nothing
-        Return CInt(s)
+    Private Shared Function ToDate(ByVal s As String) As DateTime?
+        Return If(s = "", Nothing, New DateTime?(DateTime.ParseExact(s, TimeFormat, CultureInfo.InvariantCulture)))
     End Function
 
-#Region "vCalendar 1.0 (.vcs) files"
-    ''' <summary>
-    ''' The appointments of a vCalendar file. An all-day appointment has dates without times; an
-    ''' alert is a DALARM time before the start.
-    ''' </summary>
+    Private Shared Function ToMinutes(ByVal s As String) As Integer?
+        Return If(s = "", Nothing, New Integer?(s))
+    End Function
+
+    ''' <summary>A vCalendar 1.0 file's appointments (none if it is missing); alerts are DALARM times.</summary>
     Public Shared Function ReadVCalendar(ByVal fileName As String) As List(Of WMAppointment)
         Dim list As New List(Of WMAppointment)
-        Dim appt As WMAppointment = Nothing
-        Dim alarms As New List(Of DateTime)
-        For Each line As String In File.ReadAllLines(fileName)
-            Dim colon As Integer = line.IndexOf(":"c)
-            If colon < 0 Then Continue For
-            Dim name As String = line.Substring(0, colon).Split(";"c)(0).ToUpperInvariant()
-            Dim value As String = line.Substring(colon + 1)
-            Select Case name
-                Case "BEGIN"
-                    If value.ToUpperInvariant() = "VEVENT" Then appt = New WMAppointment : alarms.Clear()
-                Case "END"
-                    If value.ToUpperInvariant() = "VEVENT" AndAlso appt IsNot Nothing Then
-                        Dim starts As DateTime = appt.StartDate
-                        If alarms.Count > 0 Then appt.Alert = CInt((starts - alarms(0)).TotalMinutes)
-                        If alarms.Count > 1 Then appt.Alert2 = CInt((starts - alarms(1)).TotalMinutes)
-                        list.Add(appt)
-                        appt = Nothing
-                    End If
-                Case Else
-                    If appt Is Nothing Then Continue For
-                    Select Case name
-                        Case "SUMMARY" : appt.Subject = VUnescape(value)
-                        Case "LOCATION" : appt.Location = VUnescape(value)
-                        Case "DESCRIPTION" : appt.Body = VUnescape(value)
-                        Case "DTSTART"
-                            appt.StartDate = VDate(value)
-                            appt.AllDay = value.Length = 8
-                        Case "DTEND" : appt.EndDate = VDate(value)
-                        Case "DALARM" : alarms.Add(VDate(value.Split(";"c)(0)))
-                        Case "RRULE"
-                            Dim words As String() = value.Split(" "c)
-                            appt.Repeat = If(VRules.FirstOrDefault(Function(p) p.Value = words(0)).Key, "None")
-                            If Not words.Last().StartsWith("#") Then appt.RepeatEnd = VDate(words.Last())
-                    End Select
-            End Select
+        For Each ev As Match In Regex.Matches(If(File.Exists(fileName), File.ReadAllText(fileName), ""), "(?ims)^BEGIN:VEVENT.*?^END:VEVENT")
+            Dim v = Function(name As String) VUnescape(Regex.Match(ev.Value, "(?im)^" & name & "(;[^:\n]*)?:(.*?)\r?$").Groups(2).Value)
+            Dim rule = v("RRULE").Split(" "c)
+            Dim a As New WMAppointment With {.Subject = v("SUMMARY"), .Location = v("LOCATION"), .Body = v("DESCRIPTION"), .StartDate = VDate(v("DTSTART")),
+                .EndDate = VDate(v("DTEND")), .AllDay = v("DTSTART").Length = 8, .Repeat = If(VRules.FirstOrDefault(Function(p) p.Value = rule(0)).Key, "None")}
+            If rule.Length > 1 AndAlso Not rule.Last().StartsWith("#") Then a.RepeatEnd = VDate(rule.Last())
+            Dim alarms = Regex.Matches(ev.Value, "(?im)^DALARM[^:\n]*:([^;\r\n]*)").Cast(Of Match).Select(Function(m) New Integer?((a.StartDate - VDate(m.Groups(1).Value)).TotalMinutes))
+            a.Alert = alarms.ElementAtOrDefault(0)
+            a.Alert2 = alarms.ElementAtOrDefault(1)
+            list.Add(a)
         Next
         Return list
     End Function
 
     Public Shared Sub WriteVCalendar(ByVal fileName As String, ByVal appointments As IEnumerable(Of WMAppointment))
-        Dim sb As New System.Text.StringBuilder("BEGIN:VCALENDAR" & vbCrLf & "VERSION:1.0" & vbCrLf)
+        Dim lines As New List(Of String) From {"BEGIN:VCALENDAR", "VERSION:1.0"}
         For Each a As WMAppointment In appointments
-            Dim dateFormat As String = If(a.AllDay, "yyyyMMdd", "yyyyMMdd\THHmmss")
-            sb.Append("BEGIN:VEVENT" & vbCrLf)
-            sb.Append("SUMMARY:" & VEscape(a.Subject) & vbCrLf)
-            sb.Append("LOCATION:" & VEscape(a.Location) & vbCrLf)
-            sb.Append("DTSTART:" & a.StartDate.ToString(dateFormat, CultureInfo.InvariantCulture) & vbCrLf)
-            sb.Append("DTEND:" & a.EndDate.ToString(dateFormat, CultureInfo.InvariantCulture) & vbCrLf)
-            If VRules.ContainsKey(a.Repeat) Then
-                sb.Append("RRULE:" & VRules(a.Repeat) & " " & If(a.RepeatEnd.HasValue, a.RepeatEnd.Value.ToString("yyyyMMdd\THHmmss", CultureInfo.InvariantCulture), "#0") & vbCrLf)
-            End If
-            For Each alert As Nullable(Of Integer) In {a.Alert, a.Alert2}
-                If alert.HasValue Then sb.Append("DALARM:" & a.StartDate.AddMinutes(-alert.Value).ToString("yyyyMMdd\THHmmss", CultureInfo.InvariantCulture) & vbCrLf)
+            Dim format = If(a.AllDay, "yyyyMMdd", VTime)
+            lines.AddRange({"BEGIN:VEVENT", "SUMMARY:" & VEscape(a.Subject), "LOCATION:" & VEscape(a.Location), "DESCRIPTION:" & VEscape(a.Body),
+                "DTSTART:" & Fmt(a.StartDate, format), "DTEND:" & Fmt(a.EndDate, format)})
+            If VRules.ContainsKey(a.Repeat) Then lines.Add("RRULE:" & VRules(a.Repeat) & " " & If(a.RepeatEnd.HasValue, Fmt(a.RepeatEnd.Value, VTime), "#0"))
+            For Each alert As Integer? In {a.Alert, a.Alert2}
+                If alert.HasValue Then lines.Add("DALARM:" & Fmt(a.StartDate.AddMinutes(-alert.Value), VTime))
             Next
-            sb.Append("DESCRIPTION:" & VEscape(a.Body) & vbCrLf)
-            sb.Append("END:VEVENT" & vbCrLf)
+            lines.Add("END:VEVENT")
         Next
-        sb.Append("END:VCALENDAR" & vbCrLf)
-        File.WriteAllText(fileName, sb.ToString())
+        File.WriteAllText(fileName, String.Join(vbCrLf, lines) & vbCrLf & "END:VCALENDAR" & vbCrLf)
     End Sub
 
-    ''' <summary>
-    ''' A vCalendar time: local yyyyMMddTHHmmss, UTC when it ends with Z, or a date yyyyMMdd.
-    ''' </summary>
+    ''' <summary>yyyyMMdd, or yyyyMMddTHHmmss (UTC if it ends with Z).</summary>
     Private Shared Function VDate(ByVal s As String) As DateTime
-        If s.Length = 8 Then Return DateTime.ParseExact(s, "yyyyMMdd", CultureInfo.InvariantCulture)
-        Dim d As DateTime = DateTime.ParseExact(s.TrimEnd("Z"c), "yyyyMMdd\THHmmss", CultureInfo.InvariantCulture)
-        Return If(s.EndsWith("Z"), DateTime.SpecifyKind(d, DateTimeKind.Utc).ToLocalTime(), d)
+        Dim d As DateTime
+        DateTime.TryParseExact(s.TrimEnd("Z"c), {"yyyyMMdd", VTime}, CultureInfo.InvariantCulture, DateTimeStyles.None, d)
+        Return If(s.EndsWith("Z"), d.ToLocalTime(), d)
     End Function
 
     Private Shared Function VEscape(ByVal s As String) As String
-        Return If(s, "").Replace("\", "\\").Replace(vbCrLf, "\n").Replace(vbLf, "\n")
+        Return s.Replace("\", "\\").Replace(vbCrLf, "\n").Replace(vbLf, "\n")
     End Function
 
     Private Shared Function VUnescape(ByVal s As String) As String
-        Return Regex.Replace(s, "\\(.)", Function(m) If(m.Groups(1).Value.ToLowerInvariant() = "n", vbCrLf, m.Groups(1).Value))
+        Return Regex.Replace(s, "\\(.)", Function(m) If(m.Groups(1).Value.ToLower() = "n", vbCrLf, m.Groups(1).Value))
     End Function
-#End Region
-
-    Shared Sub New()
-        PriviZo.Startup()
-
-    End Sub
-
 End Class

@@ -17,10 +17,8 @@ Partial Public Class WhatIsNewForm : Inherits ndWin32.GuiBaseForm
         AddToControl(btn_exit)
     End Sub
 
-    ''' <summary>This version's notes, from WhatIsNew.txt beside the program.</summary>
     Protected Overrides Sub SetInterface()
         Me.txt_Info.Text = IO.File.ReadAllText(gstrAppFolder & "WhatIsNew.txt")
-        MyBase.SetInterface()
     End Sub
 
     Shared Sub New()

@@ -8,11 +8,9 @@ Partial Class sdPicture
     Friend WithEvents chkImage As System.Windows.Forms.CheckBox
 
     Private Sub InitializeComponent()
-        Me.picImage = New System.Windows.Forms.PictureBox With {.Name = "picImage", .Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
-        Me.chkImage = New System.Windows.Forms.CheckBox With {.Name = "chkImage", .Dock = DockStyle.Bottom}
-        Me.Controls.Add(Me.picImage)
-        Me.Controls.Add(Me.chkImage)
-        Me.Name = "sdPicture"
+        Me.picImage = New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
+        Me.chkImage = New CheckBox With {.Dock = DockStyle.Bottom}
+        Me.Controls.AddRange({Me.picImage, Me.chkImage})
         Me.Size = New Size(110, 120)
         AddHandler Me.Resize, AddressOf Me.MainForm_Resize
     End Sub
