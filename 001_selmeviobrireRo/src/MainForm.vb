@@ -71,6 +71,7 @@ Public Class MainForm
 
     Private Sub MainForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         RemoveHandler MyPhone.Connect, AddressOf myPhone_Connect
+        RemoveHandler MyPhone.SMSReceived, AddressOf myPhone_SMSReceived
         Me.TabPanel1.Pages.Clear()
     End Sub
 
