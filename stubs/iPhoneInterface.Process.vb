@@ -7,7 +7,7 @@ Namespace selmevio.iPhone
 
         ''' <summary>The processes that show a window.</summary>
         Public Function GetWindows() As List(Of String())
-            Return GetProcesses().Where(Function(r) r(2) <> "").ToList()
+            Return GetProcesses().Where(Function(r) r.Length > 2 AndAlso r(2) <> "").ToList()
         End Function
 
         Public Sub KillProcess(ByVal pid As String)

@@ -27,10 +27,13 @@ Public Class CalendarTests
     <Fact> Public Sub AddsSavesAndDeletes()
         Dim f = Open()
         f.txt_Title.Text = "Dentist"
+        f.chk_NeverEndRepeat.Checked = False
+        DirectCast(f.dtRecurrenceEndDate, DateTimePicker).Value = New Date(2027, 1, 31)
         Click(f, "btn_add")
         Dim r As String() = Saved().Single()
         Assert.Equal({"1", "Dentist"}, r.Take(2))
         Assert.Equal(Today.ToString("yyyy-MM-dd") & " 09:00:00", r(3))
+        Assert.Equal("2027-01-31 00:00:00", r(7))
         Assert.Equal(1, f.lvwList.Items.Count)
         f.lvwList.Items(0).Selected = True
         f.txt_Location.Text = "Clinic"
@@ -50,7 +53,7 @@ Public Class CalendarTests
         f.txt_Title.Text = "Dentist"
         f.txtEndTime.Text = "08:00"
         Click(f, "btn_add")
-        Assert.NotEqual("", f.ErrorProvider1.GetError(f.dtEnd))
+        Assert.NotEqual("", f.ErrorProvider1.GetError(f.chk_AllDay))
         Assert.Empty(Saved())
         f.Close()
     End Sub
@@ -65,6 +68,15 @@ Public Class CalendarTests
         Sync(f, "rBtnvCalendarToiPhone", vcs)
         Assert.Equal({Dentist, all}, Saved())
         Assert.Equal(2, f.lvwList.Items.Count)
+        f.Close()
+    End Sub
+
+    <Fact> Public Sub AllDayExportedOnceWhateverItsEndTime()
+        Dim vcs As String = Path.GetTempFileName() & ".vcs"
+        Dim f = Open({"1", "Eve", "", "2026-12-24 00:00:00", "2026-12-24 23:59:59", "1", "None", "", "", "", ""})
+        Sync(f, "rBtniPhoneTovCalendar", vcs)
+        Sync(f, "rBtniPhoneTovCalendar", vcs)
+        Assert.Single(WMCalendarManager.ReadVCalendar(vcs))
         f.Close()
     End Sub
 

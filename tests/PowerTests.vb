@@ -20,6 +20,15 @@ Public Class PowerTests
         Assert.False(MyPhone.IsConnected)
     End Sub
 
+    <Fact> Public Sub OpenedOnAShutDownPhoneItsButtonsAreDisabled()
+        NewPhone()
+        MyPhone.Shutdown()
+        Dim f As New ShutdownForm(2)
+        f.Show()
+        Assert.False(Ctl(f, "btn_reboot").Enabled)
+        f.Close()
+    End Sub
+
     <Fact> Public Sub WhatIsNewShowsTheNotes()
         Dim f As New WhatIsNewForm
         f.Show()

@@ -1,7 +1,7 @@
 Public Class ProcessScreenTests
     Private Function ShownProcesses() As ProcessForm
         NewPhone()
-        MyPhone.WriteRecords("processes.txt", {New String() {"1", "launchd", ""}, New String() {"42", "Mail", "Inbox"}})
+        MyPhone.WriteRecords("processes.txt", {New String() {"1", "launchd"}, New String() {"42", "Mail", "Inbox"}})
         Dim f As New ProcessForm
         f.Show()
         Return f

@@ -74,6 +74,8 @@ Public Class SMSTests
         linkClicked.Invoke(f.llbReply, {New LinkLabelLinkClickedEventArgs(f.llbReply.Links(0))})
         Dim reply = Application.OpenForms.OfType(Of SendSMSForm).Last()
         Assert.Equal("555-0101", reply.txt_To.Text)
+        Assert.StartsWith("From Ann (555-0101)", reply.txt_History.Text)
+        Assert.Contains("To Ann (555-0101)", reply.txt_History.Text)
         linkClicked.Invoke(f.llbSendTo, {New LinkLabelLinkClickedEventArgs(f.llbSendTo.Links(0))})
         Dim forward = Application.OpenForms.OfType(Of SendSMSForm).Last()
         Assert.Equal("Hello", forward.txt_SMS.Text)

@@ -83,6 +83,25 @@ Public Class SendSMSTests
         main.Close()
     End Sub
 
+    <Fact> Public Sub PopupStaysUnderThePointerAndAJoiningMessageGetsTheFullTime()
+        NewPhone()
+        Dim pop As New NewSMS(MyPhone, New ContactManager)
+        pop.AddSMS(New SMSData With {.Contact = "555-0101", .Content = "one"})
+        pop.Show()
+        Cursor.Position = pop.Bounds.Location + New Size(5, 5)
+        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pop.Timer, {EventArgs.Empty})
+        Assert.False(pop.IsDisposed)
+        Cursor.Position = Point.Empty
+        pop.Timer.Interval = 1000
+        pop.Timer.Stop() : pop.Timer.Start()
+        Threading.Thread.Sleep(600)
+        pop.AddSMS(New SMSData With {.Contact = "555-0101", .Content = "two"})
+        Threading.Thread.Sleep(600)
+        Application.DoEvents()
+        Assert.False(pop.IsDisposed)
+        pop.Close()
+    End Sub
+
     Private Sub Link(ByVal lnk As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lnk, {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
     End Sub

@@ -106,6 +106,7 @@ Partial Class CalendarForm
         Me.ErrorProvider1 = New ErrorProvider
         ' Rows from right to left: Dock places the last first
         Me.NdPanel1.Controls.AddRange(New Control() {txt_Title, Label1})
+        Me.NdPanel1.Padding = New Padding(0, 0, 20, 0)
         Me.NdPanel2.Controls.AddRange(New Control() {txt_Location, Label2})
         Me.NdPanel3.Controls.AddRange(New Control() {chk_AllDay, txtEndTime, dtEnd, Label4, txtStartTime, dtStart, Label3})
         Me.NdPanel4.Controls.AddRange(New Control() {chk_NeverEndRepeat, dtRecurrenceEndDate, Label6, cbo_Repeat, Label5})

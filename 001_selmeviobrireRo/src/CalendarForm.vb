@@ -161,7 +161,7 @@ CheckContact:
         Dim dEnd = FieldDate(dtEnd, txtEndTime)
         ErrorProvider1.Clear()
         If txt_Title.Text.Trim() = "" Then ErrorProvider1.SetError(txt_Title, "Enter a title.") : Return Nothing
-        If dStart = Nothing OrElse dEnd < dStart Then ErrorProvider1.SetError(dtEnd, "The end (hh:mm) is before the start.") : Return Nothing
+        If dStart = Nothing OrElse dEnd < dStart Then ErrorProvider1.SetError(chk_AllDay, "The end (hh:mm) is before the start.") : Return Nothing
         Return New WMAppointment With {.Subject = txt_Title.Text.Trim(), .Location = txt_Location.Text, .Body = txt_Note.Text,
             .AllDay = chk_AllDay.Checked, .StartDate = dStart, .EndDate = dEnd, .Repeat = cbo_Repeat.Text,
             .RepeatEnd = If(chk_NeverEndRepeat.Checked, Nothing, dtRecurrenceEndDate.Value?.Date),
@@ -191,6 +191,7 @@ CheckContact:
 
     Private Sub chk_NeverEndRepeat_CheckedChanged() Handles chk_NeverEndRepeat.CheckedChanged
         dtRecurrenceEndDate.Enabled = Not chk_NeverEndRepeat.Checked
+        dtRecurrenceEndDate.Checked = dtRecurrenceEndDate.Enabled
     End Sub
 
     Private Sub btn_add_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_add.Click, btn_savemodify.Click
@@ -235,7 +236,8 @@ CheckContact:
         pnlProgress.Visible = True
         For i As Integer = 1 To source.Count
             Dim appt = source(i - 1)
-            If Not If(toPhone, phone, other).Exists(Function(a) a.Subject = appt.Subject AndAlso a.StartDate = appt.StartDate AndAlso a.EndDate = appt.EndDate) Then add(appt)
+            Dim same = Function(x As DateTime, y As DateTime) If(appt.AllDay, x.Date = y.Date, x = y)
+            If Not If(toPhone, phone, other).Exists(Function(a) a.Subject = appt.Subject AndAlso same(a.StartDate, appt.StartDate) AndAlso same(a.EndDate, appt.EndDate)) Then add(appt)
             RaiseEvent OnSync(Me, New CommonProgressEventArgs With {.Step = i, .Progress = i * 100 \ source.Count, .CurrentProgress = appt.Subject})
         Next
         pnlProgress.Visible = False

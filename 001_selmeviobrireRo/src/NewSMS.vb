@@ -51,6 +51,7 @@ Partial Public Class NewSMS
     Public Sub AddSMS(ByVal objSMS As solvaVel.PhoneData.SMSData)
         mcolSMS.Add(objSMS)
         ShowSMS()
+        Timer.Stop() : Timer.Start()
     End Sub
 
     ''' <summary>Shows message mintIndex: sender's name (else number), text and i/n.</summary>
@@ -79,7 +80,7 @@ Partial Public Class NewSMS
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
-        Me.Close()
+        If Not Me.Bounds.Contains(Cursor.Position) Then Me.Close()
     End Sub
 
     Private Sub NewSMS_FormClosed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed

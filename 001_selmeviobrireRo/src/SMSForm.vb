@@ -197,7 +197,7 @@ Partial Public Class SMSForm
         frm.Show()
         frm.txt_To.Text = sms.Contact
         For Each m As SMSData In Me.smsDataManager.Messages.Where(Function(x) x.Contact = sms.Contact).OrderBy(Function(x) x.Time)
-            frm.AddSMSContent(m.Contact, m.Time, m.Content)
+            frm.AddSMSContent(m.Contact, m.Time, m.Content, m.Box = SMSData.SentBox)
         Next
     End Sub
 

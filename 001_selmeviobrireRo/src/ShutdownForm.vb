@@ -44,7 +44,7 @@ Partial Public Class ShutdownForm
 
 
     Protected Overrides Sub InitControls()
-
+        myPhone_Connect(Nothing, Nothing)
 
         MyBase.InitControls()
     End Sub
