@@ -123,6 +123,6 @@ Public Class AppFormEx
     End Sub
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 End Class

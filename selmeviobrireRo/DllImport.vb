@@ -46,7 +46,7 @@ Friend Class DllImport
     ''' Runs once per type, before the first instance is created or a shared member is used.
     ''' </summary>
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 #End Region

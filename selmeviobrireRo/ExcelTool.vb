@@ -5,7 +5,7 @@ Partial Public Class ExcelTool
 
     Protected disposed As Boolean = False
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
     ''' <summary>

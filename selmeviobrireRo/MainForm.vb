@@ -76,6 +76,6 @@ Public Class MainForm
     End Sub
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 End Class

@@ -6,7 +6,7 @@ Partial Public Class OutlookAppointmentItem
     Private mCalendarFolders As Object = Nothing
     #Region "外部对话框"
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
     ''' <summary>
     ''' FreeComObject runs first, so the finalizer is skipped only after cleanup has been attempted.

@@ -39,6 +39,6 @@ Partial Public Class PhotoChooseForm : Inherits ndWin32.GuiBaseForm
     End Sub
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 End Class

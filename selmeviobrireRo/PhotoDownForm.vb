@@ -69,7 +69,7 @@ Partial Public Class PhotoDownForm
 #End Region
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 
     ''' <summary>Moves i steps; Next is refused at step 2 with nothing checked, at 3 without the folder.</summary>

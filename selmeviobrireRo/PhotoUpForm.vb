@@ -66,7 +66,7 @@ Partial Public Class PhotoUpForm
 #End Region
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 
     ''' <summary>Moves i steps; Next is refused at step 2 without the folder, at 3 with nothing checked.</summary>

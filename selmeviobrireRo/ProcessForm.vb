@@ -47,7 +47,7 @@ Partial Public Class ProcessForm
 #End Region
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 
     Protected Overrides Sub InitControls()

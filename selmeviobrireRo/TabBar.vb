@@ -141,7 +141,7 @@ Partial Friend Class TabBar
             Me.Cursor = Cursors.Hand
         End Sub
         Shared Sub New()
-            PriviZo.Startup()
+            Program.Startup()
 
         End Sub
     End Class
@@ -150,7 +150,7 @@ Partial Friend Class TabBar
         Inherits PBButton
 
         Shared Sub New()
-            PriviZo.Startup()
+            Program.Startup()
 
         End Sub
     End Class
@@ -180,7 +180,7 @@ Partial Friend Class TabBar
 #End Region
 
         Shared Sub New()
-            PriviZo.Startup()
+            Program.Startup()
 
         End Sub
     End Class
@@ -210,14 +210,14 @@ Partial Friend Class TabBar
 #End Region
 
         Shared Sub New()
-            PriviZo.Startup()
+            Program.Startup()
 
         End Sub
     End Class
 
 #End Region
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 End Class

@@ -118,7 +118,7 @@ Partial Public Class TabPanel
 
 #End Region
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
     ''' <summary>
@@ -131,7 +131,7 @@ Partial Public Class TabPanel
             Me.BackColor = Color.White
         End Sub
         Shared Sub New()
-            PriviZo.Startup()
+            Program.Startup()
 
         End Sub
     End Class

@@ -104,7 +104,7 @@ Public Class TabPanelPage
 
 #End Region
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 End Class

@@ -90,7 +90,7 @@ Partial Public Class TabPanelPageCollection
     ''' Runs once per type, before first use.
     ''' </summary>
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 #End Region

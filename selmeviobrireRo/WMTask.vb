@@ -35,7 +35,7 @@ Public Class WMTask
     Private id As Integer
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 

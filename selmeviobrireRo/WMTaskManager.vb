@@ -10,7 +10,7 @@ Public Class WMTaskManager
     End Function
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 

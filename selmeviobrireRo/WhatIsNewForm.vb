@@ -22,6 +22,6 @@ Partial Public Class WhatIsNewForm : Inherits ndWin32.GuiBaseForm
     End Sub
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
     End Sub
 End Class

@@ -64,7 +64,7 @@ Public Class sdPicture
     End Sub
 
     Shared Sub New()
-        PriviZo.Startup()
+        Program.Startup()
 
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.IO
 ''' <summary>
 ''' The start and the program's shared values.
 ''' </summary>
-Public Module PriviZo
+Public Module Program
     ''' <summary>The program's folder, ending with a separator.</summary>
     Public gstrAppFolder As String
     ''' <summary>The program's temp folder, ending with a separator.</summary>
