@@ -28,7 +28,7 @@ Public Class AppFormEx
 
     End Sub
 
-    Private Sub PostInfomation(Optional ByVal repost As Boolean = False)
+    Private Sub PostInformation(Optional ByVal repost As Boolean = False)
 
         If updated AndAlso Not repost Then Exit Sub
         updated = True
@@ -49,7 +49,7 @@ Public Class AppFormEx
 
     Private Sub btn_CheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The check-update button always posts with repost set.
-        PostInfomation(True)
+        PostInformation(True)
     End Sub
 
     Private Sub btn_exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_exit.Click
@@ -77,7 +77,7 @@ Public Class AppFormEx
         For Each r As String() In MyPhone.GetApplications()
             Me.lvwList.Items.Add(New ListViewItem(r))
         Next
-        PostInfomation()
+        PostInformation()
     End Sub
 
     Private Sub AppFormEx_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

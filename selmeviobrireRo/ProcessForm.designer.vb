@@ -38,7 +38,7 @@ Partial Class ProcessForm
         Me.SplitContainer.Panel1.Controls.Add(Me.tvwTree)
         Me.SplitContainer.Panel2.Controls.Add(Me.lvwList)
         Me.ndLine = New ndWin32.NDLine
-        AddHandler Me.btnRefresh.Click, AddressOf Me.btnRefresh_Chick
+        AddHandler Me.btnRefresh.Click, AddressOf Me.btnRefresh_Click
         AddHandler Me.btnKill.Click, AddressOf Me.btnKill_Click
         AddHandler Me.btnShow.Click, AddressOf Me.btnShow_Click
         AddHandler Me.btnExit.Click, AddressOf Me.btnExit_Click

@@ -28,7 +28,7 @@ Partial Public Class ProcessForm
     End Sub
 
     '重新加载所有要运行的程序
-    Private Sub btnRefresh_Chick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         RefreshWindow()
     End Sub
 

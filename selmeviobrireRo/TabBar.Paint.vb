@@ -58,14 +58,14 @@ Partial Friend Class TabBar
     Private Sub MovePageLeft()
         If m_nOffsetTab > 0 Then
             m_nOffsetTab -= 1
-            CaculateTabSize()
+            CalculateTabSize()
         End If
     End Sub
 
     Private Sub MovePageRight()
         If m_blnOverflow Then
             m_nOffsetTab += 1
-            CaculateTabSize()
+            CalculateTabSize()
         End If
     End Sub
 
@@ -73,7 +73,7 @@ Partial Friend Class TabBar
     ''' Lays the tabs out from the first one scrolled into view: each as wide as its title in its
     ''' font, at most MaxPageWidth; the tabs that pass the buttons overflow.
     ''' </summary>
-    Friend Sub CaculateTabSize()
+    Friend Sub CalculateTabSize()
         m_Rects.Clear()
         m_nOffsetTab = Math.Max(0, Math.Min(m_nOffsetTab, Pages.Count - 1))
         Dim x As Integer = 2
@@ -144,7 +144,7 @@ Partial Friend Class TabBar
         MyBase.OnResize(e)
         If m_pbLeft IsNot Nothing Then
             PlaceButtons()
-            CaculateTabSize()
+            CalculateTabSize()
         End If
     End Sub
 

@@ -87,7 +87,7 @@ Partial Friend Class TabBar
         End Get
         Set(ByVal Value As Integer)
             m_MaxPageWidth = Value
-            CaculateTabSize()
+            CalculateTabSize()
         End Set
     End Property
 

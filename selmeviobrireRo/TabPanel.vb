@@ -102,7 +102,7 @@ Partial Public Class TabPanel
             ' Setting the same index again does nothing.
             If (m_nIndexSelected <> Index) Then
                 m_nIndexSelected = Index
-                m_TabBar.CaculateTabSize()
+                m_TabBar.CalculateTabSize()
                 OnSelectedPageChanged(Me, EventArgs.Empty)
 
             End If
@@ -113,7 +113,7 @@ Partial Public Class TabPanel
     ''' A title change can alter tab widths, so the sizes are recalculated.
     ''' </summary>
     Private Sub TitleChanged(ByVal sender As Object, ByVal e As EventArgs)
-        m_TabBar.CaculateTabSize()
+        m_TabBar.CalculateTabSize()
     End Sub
 
 #End Region
