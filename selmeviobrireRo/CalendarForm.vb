@@ -194,7 +194,7 @@ CheckContact:
         dtRecurrenceEndDate.Checked = dtRecurrenceEndDate.Enabled
     End Sub
 
-    Private Sub btn_add_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_add.Click, btn_savemodify.Click
+    Private Sub btn_add_savemodify_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_add.Click, btn_savemodify.Click
         Dim appt = If(sender Is btn_add OrElse SelectedAppointment() IsNot Nothing, ReadFields(), Nothing)
         If appt Is Nothing Then Return
         If sender Is btn_add Then objCalendarManager.Add(appt) Else appt.ID = SelectedAppointment().ID : objCalendarManager.Update(appt)

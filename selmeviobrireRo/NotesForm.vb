@@ -90,7 +90,7 @@ Partial Public Class NotesForm : Inherits GuiBaseForm
     End Sub
 
     ''' <summary>Add, or rename the note shown, with AddNoteForm.</summary>
-    Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click, btn_ren.Click
+    Private Sub btn_add_ren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click, btn_ren.Click
         Dim strOldTitle As String = Nothing
         Using frm As New AddNoteForm
             If sender Is btn_ren Then

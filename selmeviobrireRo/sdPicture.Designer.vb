@@ -12,7 +12,7 @@ Partial Class sdPicture
         Me.chkImage = New CheckBox With {.Dock = DockStyle.Bottom}
         Me.Controls.AddRange({Me.picImage, Me.chkImage})
         Me.Size = New Size(110, 120)
-        AddHandler Me.Resize, AddressOf Me.MainForm_Resize
+        AddHandler Me.Resize, AddressOf Me.sdPicture_Resize
     End Sub
 
 End Class

@@ -59,7 +59,7 @@ Public Class sdPicture
     ''' <summary>
     ''' Invalidates the whole control so it is repainted at its new size.
     ''' </summary>
-    Private Sub MainForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sdPicture_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Invalidate()
     End Sub
 
