@@ -37,7 +37,7 @@ Partial Friend Class TabBar
     Private Sub PlaceButtons()
         Dim top As Integer = (Me.Height - 16) \ 2
         m_pbLeft.Location = New Point(Me.Width - WidthButtonsAll + 1, top)
-        m_pbRight.Location = New Point(Me.Width - WidthButtonsAll + 1 + 18, top)
+        m_pbRight.Location = New Point(Me.Width - WidthButtonsAll + 1 + WidthClose, top)
         m_pbClose.Location = New Point(Me.Width - WidthClose + 1, top)
     End Sub
 
