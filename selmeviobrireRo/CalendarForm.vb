@@ -211,8 +211,8 @@ CheckContact:
     Private Sub Sync()
         Using frm As New SyncCalendarForm
             If frm.ShowDialog(Me) <> DialogResult.OK Then Return
-            Dim toPhone = frm.RadioButton1.Checked OrElse frm.rBtnvCalendarToiPhone.Checked
-            If frm.RadioButton1.Checked OrElse frm.RadioButton2.Checked Then
+            Dim toPhone = frm.rBtnOutlookToiPhone.Checked OrElse frm.rBtnvCalendarToiPhone.Checked
+            If frm.rBtnOutlookToiPhone.Checked OrElse frm.rBtniPhoneToOutlook.Checked Then
                 Using outlookItems As New OutlookAppointmentItem
                     SyncAppointments(toPhone, outlookItems.GetAppointments(), AddressOf outlookItems.Add)
                 End Using

@@ -13,8 +13,8 @@ Public Class SyncCalendarForm
             ' disabled and the iPhone-to-vCalendar direction is chosen.
             outlookKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\OUTLOOK.EXE")
             If outlookKey Is Nothing Then
-                RadioButton1.Enabled = False
-                RadioButton2.Enabled = False
+                rBtnOutlookToiPhone.Enabled = False
+                rBtniPhoneToOutlook.Enabled = False
                 rBtniPhoneTovCalendar.Checked = True
             End If
         Finally
