@@ -13,14 +13,14 @@ Public Class SMSTests
         Return f
     End Function
 
-    Private Function Select1(ByVal f As SMSForm, ByVal text As String) As ListViewItem
+    Private Function SelectByText(ByVal f As SMSForm, ByVal text As String) As ListViewItem
         Dim item As ListViewItem = f.lvwList.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = text)
         item.Selected = True
         Application.DoEvents()
         Return item
     End Function
 
-    <Fact> Sub Boxes_counts_and_search()
+    <Fact> Sub BoxesCountsAndSearch()
         Dim f = Open()
         Assert.Equal({"Inbox (2)", "Sent (1)"}, f.tvwTree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
         Assert.Equal("Ann", f.lvwList.Items(1).Text)
@@ -30,9 +30,9 @@ Public Class SMSTests
         f.Close()
     End Sub
 
-    <Fact> Sub Reading_marks_read()
+    <Fact> Sub ReadingMarksRead()
         Dim f = Open()
-        Select1(f, "Hello")
+        SelectByText(f, "Hello")
         Assert.Equal("Hello", f.lbContent.Text)
         Dim stopAt = DateTime.Now.AddSeconds(5)
         While MyPhone.ReadRecords("sms.txt")(0)(1) <> "0" AndAlso DateTime.Now < stopAt
@@ -42,11 +42,11 @@ Public Class SMSTests
         f.Close()
     End Sub
 
-    <Fact> Sub Delete_and_no_selection()
+    <Fact> Sub DeleteAndNoSelection()
         Dim f = Open()
         Click(f, "btnDelete")
         Assert.Equal(3, MyPhone.ReadRecords("sms.txt").Count)
-        Select1(f, "Hello")
+        SelectByText(f, "Hello")
         Answer(Reply(DialogResult.Yes))
         Click(f, "btnDelete")
         Assert.Equal({"2", "3"}, MyPhone.ReadRecords("sms.txt").Select(Function(r) r(0)).ToArray())
@@ -54,7 +54,7 @@ Public Class SMSTests
         f.Close()
     End Sub
 
-    <Fact> Sub Backup_then_restore_on_emptied_phone()
+    <Fact> Sub BackupThenRestoreOnEmptiedPhone()
         Dim f = Open()
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
         Answer(ChooseFile(file))
@@ -67,9 +67,9 @@ Public Class SMSTests
         f.Close()
     End Sub
 
-    <Fact> Sub Reply_and_send_to()
+    <Fact> Sub ReplyAndSendTo()
         Dim f = Open()
-        Select1(f, "Hello")
+        SelectByText(f, "Hello")
         Dim linkClicked = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         linkClicked.Invoke(f.llbReply, {New LinkLabelLinkClickedEventArgs(f.llbReply.Links(0))})
         Dim reply = Application.OpenForms.OfType(Of SendSMSForm).Last()
