@@ -27,7 +27,7 @@ Partial Friend Class TabBar
     ''' <summary>
     ''' Space reserved for the three buttons (left, right, close), each 18 pixels wide: 3 × 18 = 54.
     ''' </summary>
-    Private ReadOnly WidthButtonsAll As Integer = 18 * 3
+    Private ReadOnly WidthButtonsAll As Integer = WidthClose * 3
 
     Private m_pbClose As PBCloseTab = Nothing
     Private m_pbLeft As PBLeftTab = Nothing
