@@ -62,7 +62,7 @@ Public Class AppFormEx
 #End Region
     Dim suffix As String = "&sign=YOUR_SIGN_KEY&return=fp"
     Dim postUrl As String = "http://softapi.example/iphone/soft/api/softupdate.php?method=post"
-    Dim updated As String = False
+    Dim updated As Boolean = False
     ''' <summary>
     ''' Field initializers read gstrAppFolder when the form is built, so it must be set before.
     ''' </summary>
